@@ -89,4 +89,8 @@ Partial Public Class frmSetting
     ''' </summary>
     Dim channel As String
     Dim p As Integer
+
+    Private Sub cmdclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdclose.Click
+        Me.Close()
+    End Sub
 End Class

@@ -1,0 +1,31 @@
+' Types that MainModule only declares: nothing calls a member of them.
+Public Class frmContact : Inherits Form : End Class
+Public Class frmGroup : Inherits Form : End Class
+Public Class frmCompose : Inherits Form : End Class
+Public Class frmFormats : Inherits Form : End Class
+Public Class frmFileFormats : Inherits Form : End Class
+Public Class frmInbox : Inherits Form : End Class
+Public Class frmOutbox : Inherits Form : End Class
+Public Class frmSent : Inherits Form : End Class
+Public Class frmFailure : Inherits Form : End Class
+Public Class frmSchedule : Inherits Form : End Class
+Public Class frmDetectDevices : Inherits Form : End Class
+Public Class frmStartVoiceCall : Inherits Form : End Class
+Public Class frmVoiceProfile : Inherits Form : End Class
+Public Class frmUserManagement : Inherits Form : End Class
+Public Class frmGroupToAudiomain : Inherits Form : End Class
+Public Class ForwardGroup : Inherits Form : End Class
+Public Class frmGroupToAudio1 : Inherits Form : End Class
+Public Class frmAboutUs1 : Inherits Form : End Class
+Public Class frmOutboxWeb : Inherits Form : End Class
+Public Class frmSMSSetting : Inherits Form : End Class
+Public Class frmSetting1 : Inherits Form : End Class
+Public Class frmVoipSetting : Inherits Form : End Class
+Public Class frmReplyURL : Inherits Form : End Class
+Public Class frmSimCardMap : Inherits Form : End Class
+Public Class frmActivate : Inherits Form : End Class
+Public Class FailError : Inherits Form : End Class
+Public Class Dialog : Inherits Form : End Class
+Public Class Dialog1 : Inherits Form : End Class
+Public Class Dialog2 : Inherits Form : End Class
+Public Class WebRead : End Class

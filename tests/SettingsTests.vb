@@ -1,0 +1,38 @@
+Public Class SettingsTests
+    Private Shared Function OpenFilled() As frmSetting
+        Dim f As New frmSetting
+        f.Show()
+        For Each p As Panel In {f.Paneldef, f.Panel1, f.Panel2}
+            For Each c As Control In p.Controls
+                If TypeOf c Is TextBox OrElse TypeOf c Is ComboBox Then c.Text = "5"
+            Next
+        Next
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub SaveWritesDefaultAndEachVisibleChannelWithADelay()
+        Fresh()
+        Dim f = OpenFilled()
+        f.TabControl1.SelectedTab = f.TabPage2
+        Assert.Equal({"Save"}, Answering(Sub() f.cmdsave.PerformClick()))
+        Assert.Equal({"Channel1", "Default"}, Query("select channel from settings order by channel"))
+
+        f.txtdelay1.Text = ""
+        Answering(Sub() f.cmdsave.PerformClick())
+        Assert.Equal({"Default"}, Query("select channel from settings"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NonNumericDelayFailsTheSave()
+        Fresh()
+        Dim f = OpenFilled()
+        f.TabControl1.SelectedTab = f.TabPage2
+        f.txtdelay1.Text = "abc"
+        Dim titles As List(Of String) = Nothing
+        Assert.Throws(Of InvalidCastException)(Sub() titles = Answering(Sub() f.cmdsave.PerformClick()))
+        Assert.Equal({"Default"}, Query("select channel from settings"))
+        f.Close()
+    End Sub
+End Class
