@@ -7,6 +7,7 @@ Public Class SettingsTests
                 If TypeOf c Is TextBox OrElse TypeOf c Is ComboBox Then c.Text = "5"
             Next
         Next
+        f.TabControl1.SelectedTab = f.TabPage2
         Return f
     End Function
 
@@ -14,7 +15,6 @@ Public Class SettingsTests
     Public Sub SaveWritesDefaultAndEachVisibleChannelWithADelay()
         Fresh()
         Dim f = OpenFilled()
-        f.TabControl1.SelectedTab = f.TabPage2
         Assert.Equal({"Save"}, Answering(Sub() f.cmdsave.PerformClick()))
         Assert.Equal({"Channel1", "Default"}, Query("select channel from settings order by channel"))
 
@@ -28,10 +28,8 @@ Public Class SettingsTests
     Public Sub NonNumericDelayFailsTheSave()
         Fresh()
         Dim f = OpenFilled()
-        f.TabControl1.SelectedTab = f.TabPage2
         f.txtdelay1.Text = "abc"
-        Dim titles As List(Of String) = Nothing
-        Assert.Throws(Of InvalidCastException)(Sub() titles = Answering(Sub() f.cmdsave.PerformClick()))
+        Assert.Throws(Of InvalidCastException)(Sub() Answering(Sub() f.cmdsave.PerformClick()))
         Assert.Equal({"Default"}, Query("select channel from settings"))
         f.Close()
     End Sub
