@@ -9,6 +9,7 @@ Partial Class MDIParent
         Me.components = New System.ComponentModel.Container()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.mnusetting = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuhttp = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel1 = New System.Windows.Forms.FlowLayoutPanel()
         Me.cmdoutbox = New System.Windows.Forms.Button()
         Me.lblout = New System.Windows.Forms.Label()
@@ -23,8 +24,9 @@ Partial Class MDIParent
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnusetting})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnusetting, Me.mnuhttp})
         Me.mnusetting.Text = "Settings"
+        Me.mnuhttp.Text = "HTTP Server"
         '
         'Panel1
         '
@@ -64,6 +66,7 @@ Partial Class MDIParent
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnusetting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuhttp As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents cmdoutbox As System.Windows.Forms.Button
     Friend WithEvents lblout As System.Windows.Forms.Label

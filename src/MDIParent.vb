@@ -22,4 +22,8 @@ Public Class MDIParent
         ShowChild(ObjSetting)
     End Sub
 
+    Private Sub mnuhttp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuhttp.Click
+        ShowChild(ObjHttpSettings)
+    End Sub
+
 End Class

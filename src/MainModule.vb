@@ -137,7 +137,7 @@ Module MainModule
     Public COMMAND_FILE As String 'command file read at startup
     Public jarCommand As String
 
-    Public HTTPLog As String 'to save log for HTTP Server
+    Public HTTPLog As String = "" 'to save log for HTTP Server
 
 #Region "=================== Database Related Functions ======================"
     Sub Connect()

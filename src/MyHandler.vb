@@ -380,7 +380,7 @@ Public Class MyHandler
                                     Dim sms As Boolean = False
                                     While (sms = False)
                                         Try
-                                            com = New OleDbCommand("insert into outbox values(" & sws & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,'" & Now & "',?,'Pending'," & msgid & ") ", con)
+                                            com = New OleDbCommand("insert into outbox values(" & sws & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,'" & Now & "',?,'Pending'," & msgid & ",1) ", con)
                                             com.Parameters.AddWithValue("?", DPPath)
                                             com.Parameters.AddWithValue("?", priority)
                                             com.ExecuteNonQuery()

@@ -4,11 +4,7 @@ Public Class VoiceWebRead : End Class
 Public Class ScheduleThread : End Class
 Public Class frmStartVoiceCallNew : Inherits Form : End Class
 Public Class frmOutboxWebVoice : Inherits Form : End Class
-Public Class frmHttpSettings : Inherits Form : End Class
 Public Class frmOutboxDirectory : Inherits Form : End Class
 Public Class frmForwardFromDir : Inherits Form : End Class
 Public Class DirOutboxClass : End Class
 Public Class ForwardOutboxClass : End Class
-Namespace Global.RedCorona.Net
-    Public Class HttpServer : End Class
-End Namespace

@@ -1,0 +1,81 @@
+Imports System.Net
+
+Public Class HttpApiTests
+    Implements IDisposable
+
+    Private Const Port As Integer = 18081
+    Private ReadOnly server As RedCorona.Net.HttpServer
+
+    ' A fresh database with one active user, valid until next year with a credit of 5, whose voice
+    ' profile names an espeak-ng voice; the API served as frmHttpSettings serves it.
+    Public Sub New()
+        Fresh()
+        Query("insert into UserManagement values('amit','pw','" & Now.AddYears(1).ToString("yyyy-MM-dd") & "',5,1,1,'Channel1','Default')")
+        Query("insert into voiceprofile values('Default','English_(America)',100,0,18)")
+        File.WriteAllText(Path.Combine(AppPath, "WebFiles", "hello.txt"), "hello there")
+        server = New RedCorona.Net.HttpServer(Port, New MyHandler)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        server.Close()
+    End Sub
+
+    Private Shared Function Ask(ByVal pathAndQuery As String) As String
+        Dim request = CType(WebRequest.Create("http://localhost:" & Port & pathAndQuery), HttpWebRequest)
+        request.Timeout = 30000
+        Using response = request.GetResponse(), reader As New StreamReader(response.GetResponseStream())
+            Return reader.ReadToEnd()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub SendVoiceCallSpeaksTheTextIntoAPendingCall()
+        Assert.Equal("Submitted Successfully...", Ask("/SendVoiceCall?username=amit&password=pw&mobileno=9876543210&typeofcall=text&voice=hello.txt"))
+        Assert.Equal({"9876543210|Channel1|Pending"}, Query("select mobileno||'|'||channel||'|'||status from outbox"))
+        Dim wave = Query("select audiofile from outbox")(0).Replace("\", "/")
+        Assert.True(New FileInfo(wave).Length > 1000)
+        Assert.Equal({"4"}, Query("select Credit from UserManagement"))
+    End Sub
+
+    <Fact>
+    Public Sub CreditIsDeductedByTheNumbersQueuedAndCapsThem()
+        Assert.Equal("Submitted Successfully...", Ask("/SendVoiceCall?username=amit&password=pw&mobileno=9876543210%2C9876543211%2C9876543212&typeofcall=text&voice=hello.txt"))
+        Assert.Equal(3, Query("select autono from outbox where status='Pending'").Count)
+        Assert.Equal({"2"}, Query("select Credit from UserManagement"))
+
+        Ask("/SendVoiceCall?username=amit&password=pw&mobileno=9876543213%2C9876543214%2C9876543215&typeofcall=text&voice=hello.txt")
+        Assert.Equal(5, Query("select autono from outbox").Count)
+        Assert.Equal({"0"}, Query("select Credit from UserManagement"))
+    End Sub
+
+    <Fact>
+    Public Sub ScheduleVoiceCallStoresUnprocessedRowsForTheDateAndTime()
+        Assert.Equal("Submitted Successfully...", Ask("/ScheduleVoiceCall?username=amit&password=pw&mobileno=9876543210%2C9876543211&typeofcall=text&voice=hello.txt&date=2030-01-02&time=10%3A30"))
+        Assert.Equal({"9876543210|2030-01-02|10:30|UnProcessed", "9876543211|2030-01-02|10:30|UnProcessed"},
+                     Query("select mobileno||'|'||scheduledate||'|'||scheduletime||'|'||status from schedule order by autono"))
+        Assert.Empty(Query("select autono from outbox"))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateVoiceStatusMovesTheCallToFailOrSuccess()
+        Query("insert into TempCallRecord values(7,'t7','3','k','Channel1','" & Now & "',1,'" & Now & "',1,'9876543210','a.wav','Dialing',' ',1,'amit',1)")
+        Query("insert into TempCallRecord values(8,'t8','4','k','Channel2','" & Now & "',1,'" & Now & "',1,'9876543211','b.wav','Dialing',' ',1,'amit',1)")
+        Assert.Equal("Voice Status Updated.", Ask("/updatevoicestatus?uid=7&calledon=now&calltime=0"))
+        Assert.Equal("Voice Status Updated.", Ask("/updatevoicestatus?uid=8&calledon=now&calltime=12"))
+        Assert.Equal({"t7|Channel1|0"}, Query("select transactionid||'|'||mobileno||'|'||calltime from fail"))
+        Assert.Equal({"t8|Channel2|12"}, Query("select transactionid||'|'||mobileno||'|'||calltime from success"))
+        Assert.Empty(Query("select MessageId from TempCallRecord"))
+    End Sub
+
+    <Fact>
+    Public Sub RefusalsSayWhy()
+        Assert.Equal("Incomplete Parameter.", Ask("/SendVoiceCall?username=amit&password=pw&mobileno=9876543210&typeofcall=text"))
+        Assert.Equal("Invalid User Name Or Password", Ask("/SendVoiceCall?username=amit&password=no&mobileno=9876543210&typeofcall=text&voice=hello.txt"))
+        Query("update UserManagement set Credit=0")
+        Assert.Equal("Your Credit Is 0", Ask("/SendVoiceCall?username=amit&password=pw&mobileno=9876543210&typeofcall=text&voice=hello.txt"))
+        Query("update UserManagement set Credit=5, CheckActive=1, Validity='2020-01-01'")
+        Assert.Equal("Your Validity is Expired", Ask("/SendVoiceCall?username=amit&password=pw&mobileno=9876543210&typeofcall=text&voice=hello.txt"))
+        Assert.Equal({"False"}, Query("select CheckActive from UserManagement"))
+        Assert.Empty(Query("select autono from outbox"))
+    End Sub
+End Class
