@@ -10,6 +10,7 @@ Partial Class MDIParent
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.mnusetting = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuhttp = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuvoicecall = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel1 = New System.Windows.Forms.FlowLayoutPanel()
         Me.cmdoutbox = New System.Windows.Forms.Button()
         Me.lblout = New System.Windows.Forms.Label()
@@ -24,9 +25,10 @@ Partial Class MDIParent
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnusetting, Me.mnuhttp})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnusetting, Me.mnuvoicecall, Me.mnuhttp})
         Me.mnusetting.Text = "Settings"
         Me.mnuhttp.Text = "HTTP Server"
+        Me.mnuvoicecall.Text = "Start Voice Call"
         '
         'Panel1
         '
@@ -67,6 +69,7 @@ Partial Class MDIParent
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnusetting As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuhttp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuvoicecall As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents cmdoutbox As System.Windows.Forms.Button
     Friend WithEvents lblout As System.Windows.Forms.Label

@@ -1,9 +1,20 @@
 Public Class MDIParent
 
+    Dim engine As Process
+
+    ' Starts the SIP calling engine that Comfile.txt names, from the program's folder.
     Private Sub MDIParent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Connect()
         RefreshCaption()
         Timer1.Start()
+        If Trim(jarCommand) <> "" Then
+            Dim parts() As String = Trim(jarCommand).Split(New Char() {" "c}, 2)
+            engine = Process.Start(New ProcessStartInfo(parts(0), If(parts.Length > 1, parts(1), "")) With {.WorkingDirectory = AppPath, .UseShellExecute = False})
+        End If
+    End Sub
+
+    Private Sub MDIParent_FormClosed(ByVal sender As System.Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If engine IsNot Nothing AndAlso Not engine.HasExited Then engine.Kill()
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -20,6 +31,10 @@ Public Class MDIParent
 
     Private Sub mnusetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnusetting.Click
         ShowChild(ObjSetting)
+    End Sub
+
+    Private Sub mnuvoicecall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuvoicecall.Click
+        ShowChild(ObjVoiceCallNew)
     End Sub
 
     Private Sub mnuhttp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuhttp.Click

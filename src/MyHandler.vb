@@ -591,7 +591,7 @@ Public Class MyHandler
         dtmfstr = obres("Filter").ToString().Replace(Chr(34), "")
         dtmfstr = dtmfstr.Replace("[", "")
         dtmfstr = dtmfstr.Replace("]", "")
-        dtmfstr = dtmfstr.Replace(vbCrLf, "")
+        dtmfstr = dtmfstr.Replace(vbCrLf, "").Replace(vbLf, "")
         dtmfstr = dtmfstr.Replace(" ", "")
         If dtmfstr = "null" Then
             dtmfstr = ""

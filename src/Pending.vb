@@ -1,8 +1,6 @@
 ' Empty until their issues bring them in.
-Public Class VoiceCallClass : End Class
 Public Class VoiceWebRead : End Class
 Public Class ScheduleThread : End Class
-Public Class frmStartVoiceCallNew : Inherits Form : End Class
 Public Class frmOutboxWebVoice : Inherits Form : End Class
 Public Class frmOutboxDirectory : Inherits Form : End Class
 Public Class frmForwardFromDir : Inherits Form : End Class

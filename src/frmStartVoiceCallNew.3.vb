@@ -39,7 +39,7 @@ Partial Public Class frmStartVoiceCallNew
     Public WithEvents cmdstart31 As System.Windows.Forms.Button
     Public WithEvents cmdstop32 As System.Windows.Forms.Button
 
-    Public Sub cmdstop24_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop24_Click(sender As Object, e As EventArgs) Handles cmdstop24.Click
         Try
             cmdstart24.Enabled = True
             cmdstop24.Enabled = False
@@ -50,7 +50,7 @@ Partial Public Class frmStartVoiceCallNew
             Voiceflag(24) = True
             ' The path is built from AppPath, so a Resources folder with this exact file name must
             ' sit under it. Every line's stop handler loads the same file.
-            PBSignal24.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal24.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             ' The error is shown, not rethrown. A line that fails inside stop-all therefore does
             ' not keep the following lines from being stopped.
@@ -58,97 +58,97 @@ Partial Public Class frmStartVoiceCallNew
         End Try
     End Sub
 
-    Public Sub cmdstop25_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop25_Click(sender As Object, e As EventArgs) Handles cmdstop25.Click
         Try
             cmdstart25.Enabled = True
             cmdstop25.Enabled = False
             cmbvol25.Enabled = True
             Voiceflag(25) = True
-            PBSignal25.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal25.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
     End Sub
 
-    Public Sub cmdstop26_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop26_Click(sender As Object, e As EventArgs) Handles cmdstop26.Click
         Try
             cmdstart26.Enabled = True
             cmdstop26.Enabled = False
             cmbvol26.Enabled = True
             Voiceflag(26) = True
-            PBSignal26.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal26.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
     End Sub
 
-    Public Sub cmdstop27_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop27_Click(sender As Object, e As EventArgs) Handles cmdstop27.Click
         Try
             cmdstart27.Enabled = True
             cmdstop27.Enabled = False
             cmbvol27.Enabled = True
             Voiceflag(27) = True
-            PBSignal27.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal27.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
     End Sub
 
-    Public Sub cmdstop28_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop28_Click(sender As Object, e As EventArgs) Handles cmdstop28.Click
         Try
             cmdstart28.Enabled = True
             cmdstop28.Enabled = False
             cmbvol28.Enabled = True
             Voiceflag(28) = True
-            PBSignal28.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal28.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
     End Sub
 
-    Public Sub cmdstop29_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop29_Click(sender As Object, e As EventArgs) Handles cmdstop29.Click
         Try
             cmdstart29.Enabled = True
             cmdstop29.Enabled = False
             cmbvol29.Enabled = True
             Voiceflag(29) = True
-            PBSignal29.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal29.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
     End Sub
 
-    Public Sub cmdstop30_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop30_Click(sender As Object, e As EventArgs) Handles cmdstop30.Click
         Try
             cmdstart30.Enabled = True
             cmdstop30.Enabled = False
             cmbvol30.Enabled = True
             Voiceflag(30) = True
-            PBSignal30.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal30.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
     End Sub
 
-    Public Sub cmdstop31_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop31_Click(sender As Object, e As EventArgs) Handles cmdstop31.Click
         Try
             cmdstart31.Enabled = True
             cmdstop31.Enabled = False
             cmbvol31.Enabled = True
             Voiceflag(31) = True
-            PBSignal31.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal31.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
     End Sub
 
-    Public Sub cmdstop32_Click(sender As Object, e As EventArgs)
+    Public Sub cmdstop32_Click(sender As Object, e As EventArgs) Handles cmdstop32.Click
         Try
-            cmdstop32.Enabled = True
+            cmdstart32.Enabled = True
             cmdstop32.Enabled = False
-            cmdstop32.Enabled = True
+            cmbvol32.Enabled = True
             Voiceflag(32) = True
-            PBSignal32.Load(AppPath & "\Resources\Signal_strength_0.png")
+            PBSignal32.Load(AppPath & "/Resources/Signal_strength_0.png")
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
@@ -212,7 +212,7 @@ Partial Public Class frmStartVoiceCallNew
 
     End Sub
 
-    Private Sub cmdclear4_Click(sender As Object, e As EventArgs)
+    Private Sub cmdclear4_Click(sender As Object, e As EventArgs) Handles cmdclear4.Click
         VoiceLog(31) = " "
         VoiceLog(32) = " "
     End Sub
@@ -343,11 +343,11 @@ Partial Public Class frmStartVoiceCallNew
     End Sub
 
 
-    Private Sub txtlog31_Click(sender As Object, e As EventArgs)
+    Private Sub txtlog31_Click(sender As Object, e As EventArgs) Handles txtlog31.Click
         txtlog31.SelectAll()
     End Sub
 
-    Private Sub txtlog32_Click(sender As Object, e As EventArgs)
+    Private Sub txtlog32_Click(sender As Object, e As EventArgs) Handles txtlog32.Click
         txtlog32.SelectAll()
     End Sub
 
@@ -413,7 +413,7 @@ Partial Public Class frmStartVoiceCallNew
 
     End Sub
 
-    Private Sub cmdstartall4_Click(sender As Object, e As EventArgs)
+    Private Sub cmdstartall4_Click(sender As Object, e As EventArgs) Handles cmdstartall4.Click
 
         cmdstartall4.Enabled = False
         cmdstopall4.Enabled = True
@@ -479,7 +479,7 @@ Partial Public Class frmStartVoiceCallNew
         cmdstop30_Click(sender, e)
     End Sub
 
-    Private Sub cmdstopall4_Click(sender As Object, e As EventArgs)
+    Private Sub cmdstopall4_Click(sender As Object, e As EventArgs) Handles cmdstopall4.Click
         cmdstartall4.Enabled = True
         cmdstopall4.Enabled = False
         cmdstop31_Click(sender, e)

@@ -12,7 +12,7 @@ Imports System.Data.OleDb
 
 Partial Public Class frmStartVoiceCallNew
     Inherits System.Windows.Forms.Form
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         ' Any exception from any line is swallowed and ends the whole tick. Examples are a signal
         ' image that PictureBox.Load cannot read or an index past an array's upper bound. All
         ' lines after the failing one, and all Voiceflag handling below, are skipped for that

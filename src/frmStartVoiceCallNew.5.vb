@@ -30,7 +30,7 @@ Partial Public Class frmStartVoiceCallNew
     ''' Runs once per tick and updates every line. A line is treated as busy while its start button
     ''' is disabled, and the counter advances only while its status is "Connected".
     ''' </summary>
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
 
         If cmdstart1.Enabled = False Then
             ' A busy line that has not connected yet, or has left "Connected", keeps its counter
@@ -268,7 +268,7 @@ Partial Public Class frmStartVoiceCallNew
     ''' <summary>
     ''' Empties the media folder of each line, 1 through 32, and then reports the result.
     ''' </summary>
-    Private Sub cmdclrsipmedia_Click(sender As Object, e As EventArgs)
+    Private Sub cmdclrsipmedia_Click(sender As Object, e As EventArgs) Handles cmdclrsipmedia.Click
         Try
             Dim directory As String
             Dim n As Integer
@@ -300,7 +300,7 @@ Partial Public Class frmStartVoiceCallNew
     ''' Same steps as the media command, but for each line's logs folder. The two commands share
     ''' nothing, so a change to one has to be copied to the other.
     ''' </summary>
-    Private Sub cmdclrsiplog_Click(sender As Object, e As EventArgs)
+    Private Sub cmdclrsiplog_Click(sender As Object, e As EventArgs) Handles cmdclrsiplog.Click
         Try
             Dim directory As String
             Dim n As Integer

@@ -8,9 +8,11 @@ Namespace Global.RedCorona.Net
     Public Class HttpServer
         Private ReadOnly listener As New HttpListener
         Private ReadOnly handler As SubstitutingFileReader
+        Public ReadOnly Port As Integer
 
         Public Sub New(ByVal port As Integer, ByVal handler As SubstitutingFileReader)
             Me.handler = handler
+            Me.Port = port
             listener.Prefixes.Add("http://localhost:" & port & "/")
             listener.Start()
             listener.BeginGetContext(AddressOf Serve, Nothing)

@@ -32,6 +32,15 @@ Friend Module Helpers
         Return found
     End Function
 
+    ' Waits up to ten seconds for the condition.
+    Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim until As Date = Now.AddSeconds(10)
+        While Not condition() And Now < until
+            Threading.Thread.Sleep(100)
+        End While
+        Return condition()
+    End Function
+
     ' Runs the action, closing each message box it opens; returns their titles.
     Function Answering(ByVal action As Action) As List(Of String)
         Dim titles As New List(Of String)

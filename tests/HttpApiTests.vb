@@ -62,8 +62,8 @@ Public Class HttpApiTests
         Query("insert into TempCallRecord values(8,'t8','4','k','Channel2','" & Now & "',1,'" & Now & "',1,'9876543211','b.wav','Dialing',' ',1,'amit',1)")
         Assert.Equal("Voice Status Updated.", Ask("/updatevoicestatus?uid=7&calledon=now&calltime=0"))
         Assert.Equal("Voice Status Updated.", Ask("/updatevoicestatus?uid=8&calledon=now&calltime=12"))
-        Assert.Equal({"t7|Channel1|0"}, Query("select transactionid||'|'||mobileno||'|'||calltime from fail"))
-        Assert.Equal({"t8|Channel2|12"}, Query("select transactionid||'|'||mobileno||'|'||calltime from success"))
+        Assert.Equal({"t7|Channel1|0"}, Query("select transactionid||'|'||channel||'|'||calltime from fail"))
+        Assert.Equal({"t8|Channel2|12"}, Query("select transactionid||'|'||channel||'|'||calltime from success"))
         Assert.Empty(Query("select MessageId from TempCallRecord"))
     End Sub
 
