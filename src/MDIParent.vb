@@ -5,6 +5,14 @@ Public Class MDIParent
     ' Starts the SIP calling engine that Comfile.txt names, from the program's folder.
     Private Sub MDIParent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Connect()
+        ' The channels that have a device connected, offered by the outbox screens.
+        Dim channels As New List(Of String)
+        dr = New OleDb.OleDbCommand("select channel from portsetting order by channel", con).ExecuteReader
+        While dr.Read
+            channels.Add(dr("channel"))
+        End While
+        dr.Close()
+        ChannelStr = String.Join(",", channels)
         RefreshCaption()
         Timer1.Start()
         If Trim(jarCommand) <> "" Then
@@ -35,6 +43,10 @@ Public Class MDIParent
 
     Private Sub mnuvoicecall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuvoicecall.Click
         ShowChild(ObjVoiceCallNew)
+    End Sub
+
+    Private Sub mnuweboutbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuweboutbox.Click
+        ShowChild(ObjVoiceWebOutbox)
     End Sub
 
     Private Sub mnuhttp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuhttp.Click

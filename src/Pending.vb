@@ -1,7 +1,5 @@
 ' Empty until their issues bring them in.
-Public Class VoiceWebRead : End Class
 Public Class ScheduleThread : End Class
-Public Class frmOutboxWebVoice : Inherits Form : End Class
 Public Class frmOutboxDirectory : Inherits Form : End Class
 Public Class frmForwardFromDir : Inherits Form : End Class
 Public Class DirOutboxClass : End Class

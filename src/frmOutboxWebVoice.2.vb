@@ -10,7 +10,7 @@ Partial Public Class frmOutboxWebVoice
     ''' put into it. A channel panel is shown only if a voiceweboutbox row exists for its autono (1
     ''' to 10).
     ''' </summary>
-    Private Sub frmOutboxWebVoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmOutboxWebVoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FillChannel()
         path = "c:\brasatix\sms\"
         cmdstartread.Enabled = True

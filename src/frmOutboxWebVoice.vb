@@ -68,6 +68,27 @@ Partial Public Class frmOutboxWebVoice
     Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents txtweb As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
+    Dim path As String
+    Dim answer As String
+
+    ' Reads each ticked account's queued calls from the web portal into the outbox, one
+    ' VoiceWebRead thread an account, until Stop Reading sets VoiceWebReadFlag.
+    Private Sub cmdstartread_Click(sender As Object, e As EventArgs) Handles cmdstartread.Click
+        VoiceWebReadFlag = False
+        For k As Integer = 1 To 10
+            Dim p As Control = Controls.Find("Panel" & k, True)(0)
+            If CType(Controls.Find("chk" & k, True)(0), CheckBox).Checked Then
+                objVoiceWebRead(k) = New VoiceWebRead(txtweb.Text, txtpath.Text, p.Controls("txtuser" & k).Text, p.Controls("txtpass" & k).Text, p.Controls("txtmobid" & k).Text,
+                                                      Val(p.Controls("txtfetch" & k).Text), Val(p.Controls("txtmaxqsize" & k).Text), Val(p.Controls("txtwebdelay" & k).Text),
+                                                      Val(p.Controls("txtqdelay" & k).Text), p.Controls("cmbchannel" & k).Text, Val(p.Controls("cmbpriority" & k).Text))
+                thrVoiceWebRead(k) = New Threading.Thread(AddressOf objVoiceWebRead(k).ReadWeb)
+                thrVoiceWebRead(k).IsBackground = True
+                thrVoiceWebRead(k).Start()
+            End If
+        Next
+        cmdstartread.Enabled = False
+        cmdstopread.Enabled = True
+    End Sub
 
     ''' <summary>
     ''' Close raises FormClosing, and a handler there can cancel it. When the form was opened with
@@ -78,7 +99,7 @@ Partial Public Class frmOutboxWebVoice
         Me.Close()
     End Sub
 
-    Private Sub frmOutboxWebVoice_Activated(sender As Object, e As EventArgs)
+    Private Sub frmOutboxWebVoice_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         Me.WindowState = FormWindowState.Maximized
 
     End Sub
