@@ -184,6 +184,7 @@ Public Class ForwardOutboxClass
                     Next
                     If fOutFlag = True Then Exit Do
                 End If
+                If fOutFlag = True Then Exit Do
                 Threading.Thread.Sleep(1000)
             Catch ex As Exception
                 If fOutFlag = True Then Exit Do

@@ -12,6 +12,8 @@ Partial Class MDIParent
         Me.mnuhttp = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuvoicecall = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuweboutbox = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnudiroutbox = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuforward = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel1 = New System.Windows.Forms.FlowLayoutPanel()
         Me.cmdoutbox = New System.Windows.Forms.Button()
         Me.lblout = New System.Windows.Forms.Label()
@@ -26,11 +28,13 @@ Partial Class MDIParent
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnusetting, Me.mnuvoicecall, Me.mnuweboutbox, Me.mnuhttp})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnusetting, Me.mnuvoicecall, Me.mnuweboutbox, Me.mnudiroutbox, Me.mnuforward, Me.mnuhttp})
         Me.mnusetting.Text = "Settings"
         Me.mnuhttp.Text = "HTTP Server"
         Me.mnuvoicecall.Text = "Start Voice Call"
         Me.mnuweboutbox.Text = "Web Voice Outbox"
+        Me.mnudiroutbox.Text = "Outbox Directory"
+        Me.mnuforward.Text = "Forward Directory"
         '
         'Panel1
         '
@@ -73,6 +77,8 @@ Partial Class MDIParent
     Friend WithEvents mnuhttp As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuvoicecall As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuweboutbox As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudiroutbox As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuforward As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents cmdoutbox As System.Windows.Forms.Button
     Friend WithEvents lblout As System.Windows.Forms.Label

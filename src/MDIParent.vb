@@ -49,6 +49,14 @@ Public Class MDIParent
         ShowChild(ObjVoiceWebOutbox)
     End Sub
 
+    Private Sub mnudiroutbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnudiroutbox.Click
+        ShowChild(ObjDirOutbox)
+    End Sub
+
+    Private Sub mnuforward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuforward.Click
+        ShowChild(ObjForwordDirectory)
+    End Sub
+
     Private Sub mnuhttp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuhttp.Click
         ShowChild(ObjHttpSettings)
     End Sub
