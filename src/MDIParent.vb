@@ -2,7 +2,8 @@ Public Class MDIParent
 
     Dim engine As Process
 
-    ' Starts the SIP calling engine that Comfile.txt names, from the program's folder.
+    ' Starts the scheduled calls' thread, and the SIP calling engine that Comfile.txt names from
+    ' the program's folder.
     Private Sub MDIParent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Connect()
         ' The channels that have a device connected, offered by the outbox screens.
@@ -15,6 +16,11 @@ Public Class MDIParent
         ChannelStr = String.Join(",", channels)
         RefreshCaption()
         Timer1.Start()
+        scheduleflag = False
+        objSchThr = New ScheduleThread
+        thrSchedule = New Threading.Thread(AddressOf objSchThr.CheckSchedule)
+        thrSchedule.IsBackground = True
+        thrSchedule.Start()
         If Trim(jarCommand) <> "" Then
             Dim parts() As String = Trim(jarCommand).Split(New Char() {" "c}, 2)
             engine = Process.Start(New ProcessStartInfo(parts(0), If(parts.Length > 1, parts(1), "")) With {.WorkingDirectory = AppPath, .UseShellExecute = False})
@@ -22,6 +28,7 @@ Public Class MDIParent
     End Sub
 
     Private Sub MDIParent_FormClosed(ByVal sender As System.Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        scheduleflag = True
         If engine IsNot Nothing AndAlso Not engine.HasExited Then engine.Kill()
     End Sub
 

@@ -1,2 +1,0 @@
-' Empty until their issues bring them in.
-Public Class ScheduleThread : End Class
