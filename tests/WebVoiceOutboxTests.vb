@@ -96,14 +96,20 @@ Public Class WebVoiceOutboxTests
 
     <Fact>
     Public Sub ReadingFillsTheOutboxUpToTheQueueSize()
-        VoiceWebReadFlag = False
-        Dim reader As New VoiceWebRead(Portal, audio, "web1", "secret", "IMEI-111", 5, 2, 100, 100, "Channel1", 3)
-        Dim t As New Threading.Thread(AddressOf reader.ReadWeb)
-        t.Start()
+        Dim f As New frmOutboxWebVoice
+        f.Show()
+        f.txtpath.Text = audio
+        f.txtweb.Text = Portal
+        f.chk1.Checked = True
+        f.txtuser1.Text = "web1" : f.txtpass1.Text = "secret" : f.txtfetch1.Text = "5" : f.txtmaxqsize1.Text = "2"
+        f.txtwebdelay1.Text = "100" : f.txtqdelay1.Text = "100" : f.cmbchannel1.Text = "Channel1" : f.cmbpriority1.Text = "3"
+        f.cmdstartread.PerformClick()
         Assert.True(WaitFor(Function() Query("select autono from outbox").Count = 2))
         Threading.Thread.Sleep(500)
-        VoiceWebReadFlag = True
-        Assert.True(t.Join(5000))
+        f.cmdstopread.PerformClick()
+        Assert.True(thrVoiceWebRead(1).Join(5000))
+        Assert.True(f.cmdstartread.Enabled)
+        f.Close()
 
         Assert.Equal({"9876511111|Channel1|3|Pending", "9876522222|Channel1|3|Pending"}, Query("select mobileno||'|'||channel||'|'||priority||'|'||status from outbox order by autono"))
         Assert.True(File.Exists(audio & "m2.wav"))
