@@ -72,15 +72,23 @@ Public Class WebVoiceOutboxTests
         f.Close()
     End Sub
 
-    <Fact>
-    Public Sub SavedAccountsAndPathsLoadAgain()
+    ' The screen shown with the portal's paths, and account k ticked and filled in for Channel<k>.
+    Private Function OpenWithAccount(ByVal k As Integer) As frmOutboxWebVoice
         Dim f As New frmOutboxWebVoice
         f.Show()
         f.txtpath.Text = audio
         f.txtweb.Text = Portal
-        f.chk2.Checked = True
-        f.txtuser2.Text = "web1" : f.txtpass2.Text = "secret" : f.txtfetch2.Text = "5" : f.txtmaxqsize2.Text = "2"
-        f.txtwebdelay2.Text = "100" : f.txtqdelay2.Text = "100" : f.cmbchannel2.Text = "Channel2" : f.cmbpriority2.Text = "3"
+        CType(f.Controls.Find("chk" & k, True)(0), CheckBox).Checked = True
+        Dim values() As String = {"txtuser", "web1", "txtpass", "secret", "txtfetch", "5", "txtmaxqsize", "2", "txtwebdelay", "100", "txtqdelay", "100", "cmbchannel", "Channel" & k, "cmbpriority", "3"}
+        For i As Integer = 0 To values.Length - 1 Step 2
+            f.Controls.Find(values(i) & k, True)(0).Text = values(i + 1)
+        Next
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub SavedAccountsAndPathsLoadAgain()
+        Dim f = OpenWithAccount(2)
         Assert.Equal({"Save"}, Answering(Sub() f.cmdsave.PerformClick()))
         f.Close()
 
@@ -96,13 +104,7 @@ Public Class WebVoiceOutboxTests
 
     <Fact>
     Public Sub ReadingFillsTheOutboxUpToTheQueueSize()
-        Dim f As New frmOutboxWebVoice
-        f.Show()
-        f.txtpath.Text = audio
-        f.txtweb.Text = Portal
-        f.chk1.Checked = True
-        f.txtuser1.Text = "web1" : f.txtpass1.Text = "secret" : f.txtfetch1.Text = "5" : f.txtmaxqsize1.Text = "2"
-        f.txtwebdelay1.Text = "100" : f.txtqdelay1.Text = "100" : f.cmbchannel1.Text = "Channel1" : f.cmbpriority1.Text = "3"
+        Dim f = OpenWithAccount(1)
         f.cmdstartread.PerformClick()
         Assert.True(WaitFor(Function() Query("select autono from outbox").Count = 2))
         Threading.Thread.Sleep(500)
