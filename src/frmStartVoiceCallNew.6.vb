@@ -1,6 +1,15 @@
 Partial Public Class frmStartVoiceCallNew
     Inherits System.Windows.Forms.Form
 
+    ' Disposes the component list with the form, so that a closed screen's timers stop.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     ' Starts line n: its start button and volume off, its stop button on, and a VoiceCallClass
     ' dialling the outbox on the line's own thread until the line is stopped.
     Private Sub StartLine(ByVal n As Integer)

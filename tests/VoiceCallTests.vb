@@ -18,6 +18,7 @@ Public Class VoiceCallTests
         Assert.Equal({"1|9876500003|Channel1|/tmp/9876500003.wav", "2|9876500001|Channel1|/tmp/9876500001.wav"},
                      Query("select MessageId||'|'||mobileno||'|'||channel||'|'||audiofile from TempCallRecord order by MessageId"))
         Assert.Equal({"9876500002"}, Query("select mobileno from outbox"))
+        f.Dispose()
     End Sub
 
     <Fact>
@@ -35,5 +36,6 @@ Public Class VoiceCallTests
         Pending(1, "9876500001", "Channel32", 1)
         Threading.Thread.Sleep(1500)
         Assert.Equal({"Pending"}, Query("select status from outbox"))
+        f.Dispose()
     End Sub
 End Class
