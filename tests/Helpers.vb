@@ -41,6 +41,18 @@ Friend Module Helpers
         Return condition()
     End Function
 
+    ' Whether a server answers the URL.
+    Function Responds(ByVal url As String) As Boolean
+        Try
+            Using client As New Net.WebClient
+                client.DownloadString(url)
+            End Using
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
     ' Runs the action, closing each message box it opens; returns their titles.
     Function Answering(ByVal action As Action) As List(Of String)
         Dim titles As New List(Of String)

@@ -1,4 +1,5 @@
 Imports System.Net
+Imports NAudio.Wave
 
 Public Class HttpApiTests
     Implements IDisposable
@@ -35,6 +36,34 @@ Public Class HttpApiTests
         Dim wave = Query("select audiofile from outbox")(0).Replace("\", "/")
         Assert.True(New FileInfo(wave).Length > 1000)
         Assert.Equal({"4"}, Query("select Credit from UserManagement"))
+    End Sub
+
+    ' An audio call names an MP3 (1.8 s, 22050 Hz stereo, three DTMF keys) that the web portal
+    ' stand-in serves under a new name: the outbox gets its 8000 Hz, 16-bit, mono wave.
+    <Fact>
+    Public Sub SendVoiceCallTurnsAnMp3IntoAWaveForTheLine()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim name As String = Guid.NewGuid().ToString("N") & ".mp3"
+        File.Copy(Path.Combine(Application.StartupPath, "promo.mp3"), Path.Combine(folder, name))
+        Dim portal = Process.Start(New ProcessStartInfo("mono", "WebPortal.exe 18096 " & folder) With {.UseShellExecute = False, .WorkingDirectory = Application.StartupPath})
+        Try
+            Assert.True(WaitFor(Function() Responds("http://localhost:18096/audio/" & name)))
+            Assert.Equal("Submitted Successfully...", Ask("/SendVoiceCall?username=amit&password=pw&mobileno=9876543210&typeofcall=audio&voice=http://localhost:18096/audio/" & name))
+        Finally
+            portal.Kill()
+            portal.WaitForExit()
+            Directory.Delete(folder, True)
+        End Try
+        Assert.Equal({"9876543210|Pending"}, Query("select mobileno||'|'||status from outbox"))
+        Dim wave = Query("select audiofile from outbox")(0).Replace("\", "/")
+        Assert.EndsWith("/Webfiles/" & name & ".wav", wave)
+        Using reader As New WaveFileReader(wave)
+            Assert.Equal("8000 16 1", reader.WaveFormat.SampleRate & " " & reader.WaveFormat.BitsPerSample & " " & reader.WaveFormat.Channels)
+            Assert.InRange(reader.TotalTime.TotalSeconds, 1.7, 2.0)
+            Dim samples(CInt(reader.SampleCount) - 1) As Single
+            reader.ToSampleProvider().Read(samples, 0, samples.Length)
+            Assert.True(samples.Max() > 0.3)
+        End Using
     End Sub
 
     <Fact>

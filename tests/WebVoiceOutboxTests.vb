@@ -20,19 +20,8 @@ Public Class WebVoiceOutboxTests
             File.WriteAllText(folder & "/" & name, "RIFF")
         Next
         server = Process.Start(New ProcessStartInfo("mono", "WebPortal.exe 18095 " & folder) With {.UseShellExecute = False, .WorkingDirectory = Application.StartupPath})
-        Assert.True(WaitFor(Function() Responds()))
+        Assert.True(WaitFor(Function() Responds(Portal & "/MobileNewlogin.jsp?username=x&password=x")))
     End Sub
-
-    Private Shared Function Responds() As Boolean
-        Try
-            Using client As New Net.WebClient
-                client.DownloadString(Portal & "/MobileNewlogin.jsp?username=x&password=x")
-            End Using
-            Return True
-        Catch ex As Exception
-            Return False
-        End Try
-    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         server.Kill()
