@@ -197,8 +197,8 @@ Module MainModule
 
         Dim f As Boolean = False
 
-        ' Loops until the insert succeeds. Only an error message containing "locked" adds a 20 ms
-        ' pause before the next try.
+        ' Loops until the insert succeeds. An error message containing "locked" adds a 20 ms pause
+        ' before the next try; any other error is thrown to the caller.
         While (f = False)
             Try
                 ' The row starts with status 'Pending'. Now is put into the SQL text as a string,
@@ -215,6 +215,8 @@ Module MainModule
 
                 If ex.Message.Contains("locked") Then
                     Threading.Thread.Sleep(20)
+                Else
+                    Throw
                 End If
 
             End Try
@@ -255,7 +257,7 @@ Module MainModule
         sPhone = "91" + sPhone
         Return sPhone
     End Function
-    Function NumbersOutString(ByVal Str As String) As Integer
+    Function NumbersOutString(ByVal Str As String) As Long
         Dim Result As String = ""
 
         For index As Integer = 0 To Str.Length - 1

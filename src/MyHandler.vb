@@ -166,6 +166,7 @@ Public Class MyHandler
                             Dim dno1 As Integer = MainModule.dr.GetValue(13)
                             Dim uname1 As String = MainModule.dr.GetValue(14)
                             Dim priority1 As Integer = MainModule.dr.GetValue(15)
+                            MainModule.dr.Close()
                             If calltime <> "0" Then                  'call connected
                                 SyncLock ObjLock
                                     Try
@@ -186,10 +187,13 @@ Public Class MyHandler
                                                 Exit While
                                             Catch ex As Exception
                                                 If ex.Message.ToLower().Contains("currently locked") Then
+                                                    tran.Rollback()
+                                                    SAuto = SAuto - 1
+                                                    Thread.Sleep(20)
                                                     Continue While
                                                 End If
                                                 tran.Rollback()
-                                                Exit While
+                                                Throw
                                             End Try
 
                                         End While
@@ -229,10 +233,13 @@ Public Class MyHandler
                                                 Exit While
                                             Catch ex As Exception
                                                 If ex.Message.ToLower().Contains("currently locked") Then
+                                                    tran.Rollback()
+                                                    FAuto = FAuto - 1
+                                                    Thread.Sleep(20)
                                                     Continue While
                                                 End If
                                                 tran.Rollback()
-                                                Exit While
+                                                Throw
                                             End Try
 
                                         End While
@@ -249,11 +256,16 @@ Public Class MyHandler
                                 End If
 
                             End If
+                        Else
+                            MainModule.dr.Close()
                         End If
 
                     Catch ex1 As Exception
                         Dim error_in_uid_not_exist2 As String = ex1.Message + ex1.StackTrace
-
+                        response.Content = ex1.Message
+                        Return True
+                    Finally
+                        tcon.Close()
                     End Try
                     response.Content = "Voice Status Updated."
                     HTTPLog = HTTPLog.Insert(0, "Voice Status Updated." & vbCrLf)
@@ -313,7 +325,7 @@ Public Class MyHandler
 
                         If TypeofCall.ToLower = "text" Then
                             FindPersonIndex(pfname)
-                            dtdate = voice.Substring(voice.LastIndexOf("/") + 1)
+                            dtdate = voice.Substring(voice.Replace("\", "/").LastIndexOf("/") + 1)
                             dtdate = dtdate.Insert(0, AppPath)
                             If (File.Exists(dtdate) = False) Then
                                 ur1 = voice + " " + dtdate
@@ -321,6 +333,7 @@ Public Class MyHandler
                                 If filesizedownload > 0 Then
                                     voice = dtdate
                                 Else
+                                    dr.Close()
                                     response.Content = "Invalid File."
                                     Return True
                                 End If
@@ -330,7 +343,7 @@ Public Class MyHandler
                             Dim sr As New StreamReader(voice)
                             speechtext = sr.ReadToEnd()
                             sr.Close()
-                            voice = AppPath & MobileNo.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                            voice = AppPath & Left(MobileNo, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
 
                             Svoice = New SpVoice
                             spfstream = New SpFileStream
@@ -344,7 +357,7 @@ Public Class MyHandler
                             Svoice.Speak(speechtext, svsf)
                             spfstream.Close()
                         Else
-                            dtdate = voice.Substring(voice.LastIndexOf("/") + 1)
+                            dtdate = voice.Substring(voice.Replace("\", "/").LastIndexOf("/") + 1)
                             dtdate = dtdate.Insert(0, AppPath)
                             If (File.Exists(dtdate) = False) Then
                                 ur1 = voice + " " + dtdate
@@ -352,11 +365,17 @@ Public Class MyHandler
                                 If filesizedownload > 0 Then
                                     voice = Application.StartupPath & "\Webfiles\" & (New System.IO.FileInfo(dtdate)).Name & ".wav"
                                 Else
+                                    dr.Close()
                                     response.Content = "Invalid File."
                                     Return True
                                 End If
                             Else
                                 voice = Application.StartupPath & "\Webfiles\" & (New System.IO.FileInfo(dtdate)).Name & ".wav"
+                            End If
+                            If File.Exists(voice) = False Then
+                                dr.Close()
+                                response.Content = "Invalid File."
+                                Return True
                             End If
                         End If
                         If msn(0) = "/SendVoiceCall" Then
@@ -388,6 +407,8 @@ Public Class MyHandler
                                         Catch eri As Exception
                                             If eri.Message.Contains("locked") = True Then
                                                 Thread.Sleep(20)
+                                            Else
+                                                Throw
                                             End If
                                         End Try
                                     End While
@@ -413,6 +434,8 @@ Public Class MyHandler
                                     Catch eri As Exception
                                         If eri.Message.Contains("locked") = True Then
                                             Thread.Sleep(20)
+                                        Else
+                                            Throw
                                         End If
                                     End Try
                                 End While
@@ -486,6 +509,7 @@ Public Class MyHandler
                     Else
                         response.Content = "InActive User"
                     End If
+                    dr.Close()
                 Else
                     dr.Close()
                     com = New OleDbCommand("select * from UserManagement where UserName=? and UPassword=?", con)
@@ -519,7 +543,9 @@ Public Class MyHandler
                 End If
                 Return True
             Catch ex As Exception
-                MsgBox(ex.Message + ex.StackTrace)
+                HTTPLog = HTTPLog.Insert(0, ex.Message & vbCrLf)
+                response.Content = ex.Message
+                Return True
             End Try
         End SyncLock
     End Function
@@ -541,24 +567,24 @@ Public Class MyHandler
 
                 Dim urlstr As String = replyUrlStr
 
-                urlstr = urlstr.ToLower().Replace("<msgid>", System.Web.HttpUtility.UrlEncode(msgid))
+                urlstr = Replace(urlstr, "<msgid>", System.Web.HttpUtility.UrlEncode(msgid), , , CompareMethod.Text)
 
 
-                urlstr = urlstr.ToLower().Replace("<callstatus>", System.Web.HttpUtility.UrlEncode(callstatus))
+                urlstr = Replace(urlstr, "<callstatus>", System.Web.HttpUtility.UrlEncode(callstatus), , , CompareMethod.Text)
 
-                urlstr = urlstr.ToLower().Replace("<calltime>", System.Web.HttpUtility.UrlEncode(newdate))
+                urlstr = Replace(urlstr, "<calltime>", System.Web.HttpUtility.UrlEncode(newdate), , , CompareMethod.Text)
 
-                urlstr = urlstr.ToLower().Replace("<duration>", System.Web.HttpUtility.UrlEncode(duration))
+                urlstr = Replace(urlstr, "<duration>", System.Web.HttpUtility.UrlEncode(duration), , , CompareMethod.Text)
 
-                urlstr = urlstr.ToLower().Replace("<callcomplete>", System.Web.HttpUtility.UrlEncode(callisue))
+                urlstr = Replace(urlstr, "<callcomplete>", System.Web.HttpUtility.UrlEncode(callisue), , , CompareMethod.Text)
 
-                urlstr = urlstr.ToLower().Replace("<reason>", System.Web.HttpUtility.UrlEncode(reason))
+                urlstr = Replace(urlstr, "<reason>", System.Web.HttpUtility.UrlEncode(reason), , , CompareMethod.Text)
 
-                urlstr = urlstr.ToLower().Replace("<detail>", System.Web.HttpUtility.UrlEncode(detail))
+                urlstr = Replace(urlstr, "<detail>", System.Web.HttpUtility.UrlEncode(detail), , , CompareMethod.Text)
 
-                urlstr = urlstr.ToLower().Replace("<failtext>", System.Web.HttpUtility.UrlEncode(ftext))
+                urlstr = Replace(urlstr, "<failtext>", System.Web.HttpUtility.UrlEncode(ftext), , , CompareMethod.Text)
 
-                urlstr = urlstr.ToLower().Replace("<channel>", System.Web.HttpUtility.UrlEncode(chnl))
+                urlstr = Replace(urlstr, "<channel>", System.Web.HttpUtility.UrlEncode(chnl), , , CompareMethod.Text)
 
                 Dim webrequest As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(urlstr)
                 Dim resp As System.Net.HttpWebResponse = webrequest.GetResponse()

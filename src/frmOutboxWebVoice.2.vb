@@ -55,9 +55,6 @@ Partial Public Class frmOutboxWebVoice
         com2 = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=1", con)
         dr2 = com2.ExecuteReader
         If dr2.Read Then
-            ' Setting Checked to True raises chk1_CheckedChanged at this point, which runs its
-            ' connected-device lookup in portsetting before the rest of this block executes.
-            chk1.Checked = True
             Panel1.Show()
             ' Each column read here must be non-null; assigning a DBNull value to Text throws
             ' InvalidCastException.
@@ -70,13 +67,16 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay1.Text = dr2("queuedelay")
             cmbchannel1.Text = dr2("channel")
             cmbpriority1.Text = dr2("priority")
+            ' Setting Checked to True, once the saved row is read, raises chk1_CheckedChanged: it
+            ' takes the device id from portsetting, or unticks and hides the panel when no device is
+            ' connected at the channel.
+            chk1.Checked = True
         End If
         dr2.Close()
 
         com = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=2", con)
         dr = com.ExecuteReader
         If dr.Read Then
-            chk2.Checked = True
             Panel2.Show()
             txtmobid2.Text = dr("imeino")
             txtuser2.Text = dr("username")
@@ -87,13 +87,13 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay2.Text = dr("queuedelay")
             cmbchannel2.Text = dr("channel")
             cmbpriority2.Text = dr("priority")
+            chk2.Checked = True
         End If
         dr.Close()
 
         com2 = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=3", con)
         dr2 = com2.ExecuteReader
         If dr2.Read Then
-            chk3.Checked = True
             Panel3.Show()
             txtmobid3.Text = dr2("imeino")
             txtuser3.Text = dr2("username")
@@ -104,12 +104,12 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay3.Text = dr2("queuedelay")
             cmbchannel3.Text = dr2("channel")
             cmbpriority3.Text = dr2("priority")
+            chk3.Checked = True
         End If
         dr2.Close()
         com = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=4", con)
         dr = com.ExecuteReader
         If dr.Read Then
-            chk4.Checked = True
             Panel4.Show()
             txtmobid4.Text = dr("imeino")
             txtuser4.Text = dr("username")
@@ -120,13 +120,13 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay4.Text = dr("queuedelay")
             cmbchannel4.Text = dr("channel")
             cmbpriority4.Text = dr("priority")
+            chk4.Checked = True
         End If
         dr.Close()
 
         com2 = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=5", con)
         dr2 = com2.ExecuteReader
         If dr2.Read Then
-            chk5.Checked = True
             Panel5.Show()
             txtmobid5.Text = dr2("imeino")
             txtuser5.Text = dr2("username")
@@ -137,12 +137,12 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay5.Text = dr2("queuedelay")
             cmbchannel5.Text = dr2("channel")
             cmbpriority5.Text = dr2("priority")
+            chk5.Checked = True
         End If
         dr2.Close()
         com = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=6", con)
         dr = com.ExecuteReader
         If dr.Read Then
-            chk6.Checked = True
             Panel6.Show()
             txtmobid6.Text = dr("imeino")
             txtuser6.Text = dr("username")
@@ -153,13 +153,13 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay6.Text = dr("queuedelay")
             cmbchannel6.Text = dr("channel")
             cmbpriority6.Text = dr("priority")
+            chk6.Checked = True
         End If
         dr.Close()
 
         com2 = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=7", con)
         dr2 = com2.ExecuteReader
         If dr2.Read Then
-            chk7.Checked = True
             Panel7.Show()
             txtmobid7.Text = dr2("imeino")
             txtuser7.Text = dr2("username")
@@ -170,12 +170,12 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay7.Text = dr2("queuedelay")
             cmbchannel7.Text = dr2("channel")
             cmbpriority7.Text = dr2("priority")
+            chk7.Checked = True
         End If
         dr2.Close()
         com = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=8", con)
         dr = com.ExecuteReader
         If dr.Read Then
-            chk8.Checked = True
             Panel8.Show()
             txtmobid8.Text = dr("imeino")
             txtuser8.Text = dr("username")
@@ -186,13 +186,13 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay8.Text = dr("queuedelay")
             cmbchannel8.Text = dr("channel")
             cmbpriority8.Text = dr("priority")
+            chk8.Checked = True
         End If
         dr.Close()
 
         com2 = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=9", con)
         dr2 = com2.ExecuteReader
         If dr2.Read Then
-            chk9.Checked = True
             Panel9.Show()
             txtmobid9.Text = dr2("imeino")
             txtuser9.Text = dr2("username")
@@ -203,12 +203,12 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay9.Text = dr2("queuedelay")
             cmbchannel9.Text = dr2("channel")
             cmbpriority9.Text = dr2("priority")
+            chk9.Checked = True
         End If
         dr2.Close()
         com = New OleDb.OleDbCommand("select * from voiceweboutbox where autono=10", con)
         dr = com.ExecuteReader
         If dr.Read Then
-            chk10.Checked = True
             Panel10.Show()
             txtmobid10.Text = dr("imeino")
             txtuser10.Text = dr("username")
@@ -219,6 +219,7 @@ Partial Public Class frmOutboxWebVoice
             txtqdelay10.Text = dr("queuedelay")
             cmbchannel10.Text = dr("channel")
             cmbpriority10.Text = dr("priority")
+            chk10.Checked = True
         End If
         dr.Close()
 
@@ -313,6 +314,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 ' The message is shown before the box is unchecked, so the user sees why the check
                 ' did not stay.
                 MsgBox("No Device Connected at Channel1", , "No Device")
@@ -341,7 +343,7 @@ Partial Public Class frmOutboxWebVoice
     Public Function LoginStatus(ByVal username, ByVal password, ByVal mobileid) As String
         answer = ""
         Dim newurl As String
-        newurl = txtweb.Text & "/MobileNewlogin.jsp?username=" + username + "&password=" + password + "&mobileid=" + mobileid
+        newurl = txtweb.Text & "/MobileNewlogin.jsp?username=" + Uri.EscapeDataString(username) + "&password=" + Uri.EscapeDataString(password) + "&mobileid=" + Uri.EscapeDataString(mobileid)
         Try
             Dim webreq = Net.WebRequest.Create(newurl)
             Dim response As Net.HttpWebResponse = webreq.GetResponse()
@@ -387,6 +389,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel2", , "No Device")
                 Panel2.Hide()
                 chk2.Checked = False
@@ -421,6 +424,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel3", , "No Device")
                 Panel3.Hide()
                 chk3.Checked = False
@@ -455,6 +459,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel4", , "No Device")
                 Panel4.Hide()
                 chk4.Checked = False

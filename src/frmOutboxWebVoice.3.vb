@@ -39,6 +39,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel5", , "No Device")
                 Panel5.Hide()
                 ' Clearing the box raises CheckedChanged again. That second pass runs the Else
@@ -77,6 +78,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel6", , "No Device")
                 Panel6.Hide()
                 chk6.Checked = False
@@ -111,6 +113,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel7", , "No Device")
                 Panel7.Hide()
                 chk7.Checked = False
@@ -145,6 +148,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel8", , "No Device")
                 Panel8.Hide()
                 chk8.Checked = False
@@ -179,6 +183,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel9", , "No Device")
                 Panel9.Hide()
                 chk9.Checked = False
@@ -213,6 +218,7 @@ Partial Public Class frmOutboxWebVoice
                 End If
                 dr.Close()
             Else
+                dr1.Close()
                 MsgBox("No Device Connected at Channel10", , "No Device")
                 Panel10.Hide()
                 chk10.Checked = False

@@ -66,12 +66,12 @@ Partial Public Class frmOutboxWebVoice
                 ' values land in the wrong columns.
                 com = New OleDbCommand("insert into voiceweboutbox values (1,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             ' The arguments follow AddOutboxParameters' signature order: device id, user,
             ' password, fetch, max queue size, web delay, queue delay, channel, priority. The max
             ' queue size box feeds queuesize.
             AddOutboxParameters(com, txtmobid1.Text, txtuser1.Text, txtpass1.Text, txtfetch1.Text, txtmaxqsize1.Text, txtwebdelay1.Text, txtqdelay1.Text, cmbchannel1.Text, cmbpriority1.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         ' Rows 2 to 10 repeat row 1's pattern. The number must agree in the select, the update's
@@ -86,9 +86,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (2,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid2.Text, txtuser2.Text, txtpass2.Text, txtfetch2.Text, txtmaxqsize2.Text, txtwebdelay2.Text, txtqdelay2.Text, cmbchannel2.Text, cmbpriority2.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         If chk3.Checked = True Then
@@ -100,9 +100,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (3,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid3.Text, txtuser3.Text, txtpass3.Text, txtfetch3.Text, txtmaxqsize3.Text, txtwebdelay3.Text, txtqdelay3.Text, cmbchannel3.Text, cmbpriority3.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         If chk4.Checked = True Then
@@ -114,9 +114,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (4,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid4.Text, txtuser4.Text, txtpass4.Text, txtfetch4.Text, txtmaxqsize4.Text, txtwebdelay4.Text, txtqdelay4.Text, cmbchannel4.Text, cmbpriority4.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         If chk5.Checked = True Then
@@ -128,9 +128,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (5,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid5.Text, txtuser5.Text, txtpass5.Text, txtfetch5.Text, txtmaxqsize5.Text, txtwebdelay5.Text, txtqdelay5.Text, cmbchannel5.Text, cmbpriority5.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         If chk6.Checked = True Then
@@ -142,9 +142,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (6,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid6.Text, txtuser6.Text, txtpass6.Text, txtfetch6.Text, txtmaxqsize6.Text, txtwebdelay6.Text, txtqdelay6.Text, cmbchannel6.Text, cmbpriority6.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         If chk7.Checked = True Then
@@ -156,9 +156,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (7,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid7.Text, txtuser7.Text, txtpass7.Text, txtfetch7.Text, txtmaxqsize7.Text, txtwebdelay7.Text, txtqdelay7.Text, cmbchannel7.Text, cmbpriority7.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         If chk8.Checked = True Then
@@ -170,9 +170,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (8,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid8.Text, txtuser8.Text, txtpass8.Text, txtfetch8.Text, txtmaxqsize8.Text, txtwebdelay8.Text, txtqdelay8.Text, cmbchannel8.Text, cmbpriority8.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         If chk9.Checked = True Then
@@ -184,9 +184,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (9,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid9.Text, txtuser9.Text, txtpass9.Text, txtfetch9.Text, txtmaxqsize9.Text, txtwebdelay9.Text, txtqdelay9.Text, cmbchannel9.Text, cmbpriority9.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
         End If
 
         If chk10.Checked = True Then
@@ -198,9 +198,9 @@ Partial Public Class frmOutboxWebVoice
             Else
                 com = New OleDbCommand("insert into voiceweboutbox values (10,?,?,?,?,?,?,?,?,? ) ", con)
             End If
+            dr1.Close()
             AddOutboxParameters(com, txtmobid10.Text, txtuser10.Text, txtpass10.Text, txtfetch10.Text, txtmaxqsize10.Text, txtwebdelay10.Text, txtqdelay10.Text, cmbchannel10.Text, cmbpriority10.Text)
             com.ExecuteNonQuery()
-            dr1.Close()
 
         End If
 

@@ -12,66 +12,73 @@ Partial Public Class frmSetting
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
 
         ' Every save starts from an empty table, so a channel that is skipped below loses any row
-        ' it had before. If a later MakeEntry call throws, the rows already cleared are not put
-        ' back.
-        com = New OleDbCommand("delete * from settings", con)
-        com.ExecuteNonQuery()
-        'main
-        MakeEntry("Default", txtdelayd.Text, txtfiled.Text, cmbtyped.Text, txtmaxd.Text, txtindelayd.Text, cmbvol.Text, chkdtmf.Checked, txtdtmfthr.Text, txtdtmfinv.Text, txtcdelay.Text)
+        ' it had before. The save runs as one transaction: if a MakeEntry call throws, for a box
+        ' that is empty or not a number, the rows already cleared are put back.
+        trans = con.BeginTransaction(IsolationLevel.ReadCommitted)
+        Try
+            com = New OleDbCommand("delete * from settings", con, trans)
+            com.ExecuteNonQuery()
+            'main
+            MakeEntry("Default", txtdelayd.Text, txtfiled.Text, cmbtyped.Text, txtmaxd.Text, txtindelayd.Text, cmbvol.Text, chkdtmf.Checked, txtdtmfthr.Text, txtdtmfinv.Text, txtcdelay.Text)
 
 
-        ' A channel row is written only when its panel is visible and its dial delay is filled in.
-        ' `And` evaluates both sides, which is harmless here since neither side has effects.
-        If Panel1.Visible = True And txtdelay1.Text <> "" Then
-            MakeEntry("Channel1", txtdelay1.Text, txtfile1.Text, cmbtype1.Text, txtmax1.Text, txtindelay1.Text, cmbvol1.Text, chkdtmf1.Checked, txtdtmfthr1.Text, txtdtmfinv1.Text, txtcdelay1.Text)
-        End If
+            ' A channel row is written only when its panel is visible and its dial delay is filled in.
+            ' `And` evaluates both sides, which is harmless here since neither side has effects.
+            If Panel1.Visible = True And txtdelay1.Text <> "" Then
+                MakeEntry("Channel1", txtdelay1.Text, txtfile1.Text, cmbtype1.Text, txtmax1.Text, txtindelay1.Text, cmbvol1.Text, chkdtmf1.Checked, txtdtmfthr1.Text, txtdtmfinv1.Text, txtcdelay1.Text)
+            End If
 
-        If Panel2.Visible = True And txtdelay2.Text <> "" Then
-            MakeEntry("Channel2", txtdelay2.Text, txtfile2.Text, cmbtype2.Text, txtmax2.Text, txtindelay2.Text, cmbvol2.Text, chkdtmf2.Checked, txtdtmfthr2.Text, txtdtmfinv2.Text, txtcdelay2.Text)
-        End If
+            If Panel2.Visible = True And txtdelay2.Text <> "" Then
+                MakeEntry("Channel2", txtdelay2.Text, txtfile2.Text, cmbtype2.Text, txtmax2.Text, txtindelay2.Text, cmbvol2.Text, chkdtmf2.Checked, txtdtmfthr2.Text, txtdtmfinv2.Text, txtcdelay2.Text)
+            End If
 
-        If Panel3.Visible = True And txtdelay3.Text <> "" Then
+            If Panel3.Visible = True And txtdelay3.Text <> "" Then
 
-            MakeEntry("Channel3", txtdelay3.Text, txtfile3.Text, cmbtype3.Text, txtmax3.Text, txtindelay3.Text, cmbvol3.Text, chkdtmf3.Checked, txtdtmfthr3.Text, txtdtmfinv3.Text, txtcdelay3.Text)
-        End If
-        If Panel4.Visible = True And txtdelay4.Text <> "" Then
-            MakeEntry("Channel4", txtdelay4.Text, txtfile4.Text, cmbtype4.Text, txtmax4.Text, txtindelay4.Text, cmbvol4.Text, chkdtmf4.Checked, txtdtmfthr4.Text, txtdtmfinv4.Text, txtcdelay4.Text)
-
-
-        End If
+                MakeEntry("Channel3", txtdelay3.Text, txtfile3.Text, cmbtype3.Text, txtmax3.Text, txtindelay3.Text, cmbvol3.Text, chkdtmf3.Checked, txtdtmfthr3.Text, txtdtmfinv3.Text, txtcdelay3.Text)
+            End If
+            If Panel4.Visible = True And txtdelay4.Text <> "" Then
+                MakeEntry("Channel4", txtdelay4.Text, txtfile4.Text, cmbtype4.Text, txtmax4.Text, txtindelay4.Text, cmbvol4.Text, chkdtmf4.Checked, txtdtmfthr4.Text, txtdtmfinv4.Text, txtcdelay4.Text)
 
 
-        If Panel5.Visible = True And txtdelay5.Text <> "" Then
-            MakeEntry("Channel5", txtdelay5.Text, txtfile5.Text, cmbtype5.Text, txtmax5.Text, txtindelay5.Text, cmbvol5.Text, chkdtmf5.Checked, txtdtmfthr5.Text, txtdtmfinv5.Text, txtcdelay5.Text)
-
-        End If
-
-        If Panel6.Visible = True And txtdelay6.Text <> "" Then
-            MakeEntry("Channel6", txtdelay6.Text, txtfile6.Text, cmbtype6.Text, txtmax6.Text, txtindelay6.Text, cmbvol6.Text, chkdtmf6.Checked, txtdtmfthr6.Text, txtdtmfinv6.Text, txtcdelay6.Text)
+            End If
 
 
-        End If
-        If Panel7.Visible = True And txtdelay7.Text <> "" Then
-            MakeEntry("Channel7", txtdelay7.Text, txtfile7.Text, cmbtype7.Text, txtmax7.Text, txtindelay7.Text, cmbvol7.Text, chkdtmf7.Checked, txtdtmfthr7.Text, txtdtmfinv7.Text, txtcdelay7.Text)
+            If Panel5.Visible = True And txtdelay5.Text <> "" Then
+                MakeEntry("Channel5", txtdelay5.Text, txtfile5.Text, cmbtype5.Text, txtmax5.Text, txtindelay5.Text, cmbvol5.Text, chkdtmf5.Checked, txtdtmfthr5.Text, txtdtmfinv5.Text, txtcdelay5.Text)
 
-        End If
-        If Panel8.Visible = True And txtdelay8.Text <> "" Then
+            End If
 
-            MakeEntry("Channel8", txtdelay8.Text, txtfile8.Text, cmbtype8.Text, txtmax8.Text, txtindelay8.Text, cmbvol8.Text, chkdtmf8.Checked, txtdtmfthr8.Text, txtdtmfinv8.Text, txtcdelay8.Text)
-
-
-        End If
-        If Panel9.Visible = True And txtdelay9.Text <> "" Then
-            MakeEntry("Channel9", txtdelay9.Text, txtfile9.Text, cmbtype9.Text, txtmax9.Text, txtindelay9.Text, cmbvol9.Text, chkdtmf9.Checked, txtdtmfthr9.Text, txtdtmfinv9.Text, txtcdelay9.Text)
+            If Panel6.Visible = True And txtdelay6.Text <> "" Then
+                MakeEntry("Channel6", txtdelay6.Text, txtfile6.Text, cmbtype6.Text, txtmax6.Text, txtindelay6.Text, cmbvol6.Text, chkdtmf6.Checked, txtdtmfthr6.Text, txtdtmfinv6.Text, txtcdelay6.Text)
 
 
-        End If
-        If Panel10.Visible = True And txtdelay10.Text <> "" Then
-            MakeEntry("Channel10", txtdelay10.Text, txtfile10.Text, cmbtype10.Text, txtmax10.Text, txtindelay10.Text, cmbvol10.Text, chkdtmf10.Checked, txtdtmfthr10.Text, txtdtmfinv10.Text, txtcdelay10.Text)
+            End If
+            If Panel7.Visible = True And txtdelay7.Text <> "" Then
+                MakeEntry("Channel7", txtdelay7.Text, txtfile7.Text, cmbtype7.Text, txtmax7.Text, txtindelay7.Text, cmbvol7.Text, chkdtmf7.Checked, txtdtmfthr7.Text, txtdtmfinv7.Text, txtcdelay7.Text)
 
-        End If
-        ' This is reached only if every MakeEntry call succeeded. Any exception leaves the handler
-        ' before the message.
+            End If
+            If Panel8.Visible = True And txtdelay8.Text <> "" Then
+
+                MakeEntry("Channel8", txtdelay8.Text, txtfile8.Text, cmbtype8.Text, txtmax8.Text, txtindelay8.Text, cmbvol8.Text, chkdtmf8.Checked, txtdtmfthr8.Text, txtdtmfinv8.Text, txtcdelay8.Text)
+
+
+            End If
+            If Panel9.Visible = True And txtdelay9.Text <> "" Then
+                MakeEntry("Channel9", txtdelay9.Text, txtfile9.Text, cmbtype9.Text, txtmax9.Text, txtindelay9.Text, cmbvol9.Text, chkdtmf9.Checked, txtdtmfthr9.Text, txtdtmfinv9.Text, txtcdelay9.Text)
+
+
+            End If
+            If Panel10.Visible = True And txtdelay10.Text <> "" Then
+                MakeEntry("Channel10", txtdelay10.Text, txtfile10.Text, cmbtype10.Text, txtmax10.Text, txtindelay10.Text, cmbvol10.Text, chkdtmf10.Checked, txtdtmfthr10.Text, txtdtmfinv10.Text, txtcdelay10.Text)
+
+            End If
+            trans.Commit()
+        Catch ex As Exception
+            trans.Rollback()
+            MsgBox(ex.Message, , "Error")
+            Exit Sub
+        End Try
+        ' This is reached only if every MakeEntry call succeeded. Any exception is shown instead.
         MsgBox("Record Saved", , "Save")
 
     End Sub
@@ -83,12 +90,12 @@ Partial Public Class frmSetting
     Private Sub MakeEntry(ByVal ch As String, ByVal dly As Integer, ByVal fl As String, ByVal typ As String, ByVal max As Integer, ByVal indly As Integer, ByVal volm As Integer, ByVal dtmf As Boolean, ByVal thr As Integer, ByVal intrv As Integer, ByVal cdelay As Integer)
         ' Because the save clears the table first, a read finds a row only when the same channel
         ' name is written twice in one save. Otherwise the insert branch runs.
-        com = New OleDbCommand("select * from settings where channel='" & ch & "' ", con)
+        com = New OleDbCommand("select * from settings where channel='" & ch & "' ", con, trans)
         dr = com.ExecuteReader
         If dr.Read Then
             ' playtype is the only OleDb parameter, and OleDb binds by position, so this single
             ' "?" takes typ. The Boolean dtmf is concatenated as the text True or False.
-            com1 = New OleDbCommand("update settings set dialdelay='" & dly & "',defaultfile='" & Rep(fl) & "',playtype=?,playdelay=" & max & ",indelay=" & indly & ",volume=" & volm & ",connectdelay=" & cdelay & ",enable=" & dtmf & ",dtmfthresold=" & thr & ",dtmfinterval=" & intrv & " where channel='" & ch & "' ", con)
+            com1 = New OleDbCommand("update settings set dialdelay='" & dly & "',defaultfile='" & Rep(fl) & "',playtype=?,playdelay=" & max & ",indelay=" & indly & ",volume=" & volm & ",connectdelay=" & cdelay & ",enable=" & dtmf & ",dtmfthresold=" & thr & ",dtmfinterval=" & intrv & " where channel='" & ch & "' ", con, trans)
             com1.Parameters.AddWithValue("?", typ)
 
         Else
@@ -96,7 +103,7 @@ Partial Public Class frmSetting
             ' update above names the same fields in the same order: channel, dialdelay,
             ' defaultfile, playtype, playdelay, indelay, volume, connectdelay, enable,
             ' dtmfthresold, dtmfinterval.
-            com1 = New OleDbCommand("insert into settings values('" & ch & "'," & dly & ",'" & Rep(fl) & "',?," & max & "," & indly & "," & volm & "," & cdelay & "," & dtmf & "," & thr & "," & intrv & ")", con)
+            com1 = New OleDbCommand("insert into settings values('" & ch & "'," & dly & ",'" & Rep(fl) & "',?," & max & "," & indly & "," & volm & "," & cdelay & "," & dtmf & "," & thr & "," & intrv & ")", con, trans)
             com1.Parameters.AddWithValue("?", typ)
 
         End If
@@ -111,21 +118,18 @@ Partial Public Class frmSetting
         ' Clearing the name first makes a cancelled dialog return an empty string rather than the
         ' previous pick.
         OpenFileDialog1.FileName = ""
-        ' The dialog result is ignored. A cancel therefore clears txtfiled through the empty
-        ' FileName.
-        OpenFileDialog1.ShowDialog()
+        ' A cancel leaves txtfiled as it was.
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        ' The path is placed in the box before the extension check. A rejected file stays there
-        ' and is saved with the next save.
-        txtfiled.Text = str
+        ' Only a wav file is placed in the box; a rejected file leaves the previous path there.
         If str <> "" Then
             Try
                 ' The text after the last dot is compared in lower case, so "C:\x\Call.WAV" gives
                 ' "wav". With no dot, LastIndexOf gives -1, the substring starts at 0, and the
                 ' whole path is compared.
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfiled.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -145,14 +149,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile1.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile1.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -168,14 +171,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile2.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile2.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -191,14 +193,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile3.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile3.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -214,14 +215,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile4.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile4.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -237,14 +237,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile5.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile5.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -260,14 +259,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile6.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile6.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -283,14 +281,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile7.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile7.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -306,14 +303,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile8.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile8.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -329,14 +325,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile9.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile9.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
@@ -352,14 +347,13 @@ Partial Public Class frmSetting
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav)|*.wav"
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
 
-        txtfile10.Text = str
         If str <> "" Then
             Try
                 If LCase(str.Substring(str.LastIndexOf(".") + 1)) = "wav" Then
-
+                    txtfile10.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If

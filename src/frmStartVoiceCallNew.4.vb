@@ -13,11 +13,9 @@ Imports System.Data.OleDb
 Partial Public Class frmStartVoiceCallNew
     Inherits System.Windows.Forms.Form
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
-        ' Any exception from any line is swallowed and ends the whole tick. Examples are a signal
-        ' image that PictureBox.Load cannot read or an index past an array's upper bound. All
-        ' lines after the failing one, and all Voiceflag handling below, are skipped for that
-        ' tick.
-        Try
+        ' An exception from a statement, such as a signal image that PictureBox.Load cannot read,
+        ' skips only that statement: the other lines and the Voiceflag handling below still run.
+        On Error Resume Next
             ' The HTTP log is copied on every tick, whatever state the lines are in. Replacing the
             ' whole Text each time costs in proportion to the log's length.
             txthttplog.Text() = HTTPLog
@@ -756,8 +754,6 @@ Partial Public Class frmStartVoiceCallNew
                 cmbvol32.Enabled = True
                 thrVoiceCall(32) = Nothing
             End If
-        Catch ex As Exception
-        End Try
 
     End Sub
 

@@ -153,6 +153,7 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly names As New List(Of String)
         Private ReadOnly rows As New List(Of Object())
         Private row As Integer = -1
+        Private closed As Boolean
 
         Friend Sub New(ByVal r As SqliteDataReader)
             For i As Integer = 0 To r.FieldCount - 1
@@ -166,11 +167,13 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Function Read() As Boolean
+            If closed Then Throw New InvalidOperationException("The reader is closed.")
             row += 1
             Return row < rows.Count
         End Function
 
         Public Function GetValue(ByVal i As Integer) As Object
+            If closed Then Throw New InvalidOperationException("The reader is closed.")
             Return rows(row)(i)
         End Function
 
@@ -188,6 +191,7 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Sub Close()
+            closed = True
         End Sub
     End Class
 

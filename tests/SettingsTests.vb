@@ -25,12 +25,14 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub NonNumericDelayFailsTheSave()
+    Public Sub NonNumericDelayFailsTheSaveAndKeepsTheStoredSettings()
         Fresh()
         Dim f = OpenFilled()
+        Answering(Sub() f.cmdsave.PerformClick())
         f.txtdelay1.Text = "abc"
-        Assert.Throws(Of InvalidCastException)(Sub() Answering(Sub() f.cmdsave.PerformClick()))
-        Assert.Equal({"Default"}, Query("select channel from settings"))
+        f.txtdelayd.Text = "9"
+        Assert.Equal({"Error"}, Answering(Sub() f.cmdsave.PerformClick()))
+        Assert.Equal({"Channel1|5", "Default|5"}, Query("select channel||'|'||dialdelay from settings order by channel"))
         f.Close()
     End Sub
 End Class
