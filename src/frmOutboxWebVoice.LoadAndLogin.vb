@@ -1,7 +1,6 @@
 Imports System.IO.Ports
 Imports System.Data.OleDb
 Imports System.IO
-Imports Microsoft.Office.Interop
 Partial Public Class frmOutboxWebVoice
     Inherits System.Windows.Forms.Form
 

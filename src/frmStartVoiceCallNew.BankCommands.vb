@@ -5,7 +5,6 @@ Imports Newtonsoft
 Imports Newtonsoft.Json
 Imports Microsoft.Win32
 Imports System.Windows.Forms
-Imports Microsoft.Office.Interop
 Imports System.Net.Sockets
 Imports SpeechLib
 Imports System.Threading.Thread

@@ -1,10 +1,8 @@
 Imports System.NET
 Imports System.IO.Ports
-Imports Microsoft.Office.Interop
 Imports System.Web.HttpUtility
 Imports NAudio
 Imports NAudio.Wave
-Imports SipProfessionalVoiceCallManager.Recorder.Utils
 Imports Newtonsoft
 Imports Newtonsoft.Json
 Imports System.Net.Mail

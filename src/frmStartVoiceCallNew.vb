@@ -6,12 +6,9 @@ Imports System.ComponentModel
 Imports System.Drawing.Color
 Imports System.Runtime.InteropServices
 Imports System.Threading
-Imports Http_Listener.clsHttpListener
-Imports SipProfessionalVoiceCallManager.Form1
 Imports NAudio.Wave
 Imports Newtonsoft.Json
 Imports System.Net.Mail
-Imports Microsoft.Office.Interop
 
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
