@@ -16,18 +16,18 @@ Partial Public Class frmStartVoiceCallNew
         On Error Resume Next
             ' The HTTP log is copied on every tick, whatever state the lines are in. Replacing the
             ' whole Text each time costs in proportion to the log's length.
-            txthttplog.Text() = HTTPLog
+            txthttplog.Text = HTTPLog
 
             ' A line's display refreshes only while its start button is disabled. Once the button
             ' is enabled, that line's labels, log and image keep the last values shown rather than
             ' being cleared.
-            If Not cmdstart1.Enabled() Then
+            If Not cmdstart1.Enabled Then
                 ' MobNo is the number dialled on this line; lblmob1 below shows the separate
                 ' ObjMobNo mapping.
-                lblmobile1.Text() = MobNo(1)
-                lblaudiofile1.Text() = AFile(1)
-                lblstatus1.Text() = Status(1)
-                txtlog1.Text() = VoiceLog(1)
+                lblmobile1.Text = MobNo(1)
+                lblaudiofile1.Text = AFile(1)
+                lblstatus1.Text = Status(1)
+                txtlog1.Text = VoiceLog(1)
                 ' If ObjPBSignal holds strings, VB's <> "" is also False for Nothing. A null path
                 ' and an empty path both skip the load and leave the previous image in place.
                 If ObjPBSignal(1) <> "" Then
@@ -47,11 +47,11 @@ Partial Public Class frmStartVoiceCallNew
             End If
 
 
-            If Not cmdstart2.Enabled() Then
-                lblmobile2.Text() = MobNo(2)
-                lblaudiofile2.Text() = AFile(2)
-                lblstatus2.Text() = Status(2)
-                txtlog2.Text() = VoiceLog(2)
+            If Not cmdstart2.Enabled Then
+                lblmobile2.Text = MobNo(2)
+                lblaudiofile2.Text = AFile(2)
+                lblstatus2.Text = Status(2)
+                txtlog2.Text = VoiceLog(2)
                 If ObjPBSignal(2) <> "" Then
                     PBSignal2.Load(ObjPBSignal(2))
                 End If
@@ -63,11 +63,11 @@ Partial Public Class frmStartVoiceCallNew
             End If
 
 
-            If Not cmdstart3.Enabled() Then
-                lblmobile3.Text() = MobNo(3)
-                lblaudiofile3.Text() = AFile(3)
-                lblstatus3.Text() = Status(3)
-                txtlog3.Text() = VoiceLog(3)
+            If Not cmdstart3.Enabled Then
+                lblmobile3.Text = MobNo(3)
+                lblaudiofile3.Text = AFile(3)
+                lblstatus3.Text = Status(3)
+                txtlog3.Text = VoiceLog(3)
                 If ObjPBSignal(3) <> "" Then
                     PBSignal3.Load(ObjPBSignal(3))
                 End If
@@ -80,11 +80,11 @@ Partial Public Class frmStartVoiceCallNew
 
             End If
 
-            If Not cmdstart4.Enabled() Then
-                lblmobile4.Text() = MobNo(4)
-                lblaudiofile4.Text() = AFile(4)
-                lblstatus4.Text() = Status(4)
-                txtlog4.Text() = VoiceLog(4)
+            If Not cmdstart4.Enabled Then
+                lblmobile4.Text = MobNo(4)
+                lblaudiofile4.Text = AFile(4)
+                lblstatus4.Text = Status(4)
+                txtlog4.Text = VoiceLog(4)
                 If ObjPBSignal(4) <> "" Then
                     PBSignal4.Load(ObjPBSignal(4))
                 End If
@@ -95,11 +95,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart5.Enabled() Then
-                lblmobile5.Text() = MobNo(5)
-                lblaudiofile5.Text() = AFile(5)
-                lblstatus5.Text() = Status(5)
-                txtlog5.Text() = VoiceLog(5)
+            If Not cmdstart5.Enabled Then
+                lblmobile5.Text = MobNo(5)
+                lblaudiofile5.Text = AFile(5)
+                lblstatus5.Text = Status(5)
+                txtlog5.Text = VoiceLog(5)
                 If ObjPBSignal(5) <> "" Then
                     PBSignal5.Load(ObjPBSignal(5))
                 End If
@@ -111,11 +111,11 @@ Partial Public Class frmStartVoiceCallNew
             End If
 
 
-            If Not cmdstart6.Enabled() Then
-                lblmobile6.Text() = MobNo(6)
-                lblaudiofile6.Text() = AFile(6)
-                lblstatus6.Text() = Status(6)
-                txtlog6.Text() = VoiceLog(6)
+            If Not cmdstart6.Enabled Then
+                lblmobile6.Text = MobNo(6)
+                lblaudiofile6.Text = AFile(6)
+                lblstatus6.Text = Status(6)
+                txtlog6.Text = VoiceLog(6)
                 If ObjPBSignal(6) <> "" Then
                     PBSignal6.Load(ObjPBSignal(6))
                 End If
@@ -126,11 +126,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart7.Enabled() Then
-                lblmobile7.Text() = MobNo(7)
-                lblaudiofile7.Text() = AFile(7)
-                lblstatus7.Text() = Status(7)
-                txtlog7.Text() = VoiceLog(7)
+            If Not cmdstart7.Enabled Then
+                lblmobile7.Text = MobNo(7)
+                lblaudiofile7.Text = AFile(7)
+                lblstatus7.Text = Status(7)
+                txtlog7.Text = VoiceLog(7)
                 If ObjPBSignal(7) <> "" Then
                     PBSignal7.Load(ObjPBSignal(7))
                 End If
@@ -141,11 +141,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart8.Enabled() Then
-                lblmobile8.Text() = MobNo(8)
-                lblaudiofile8.Text() = AFile(8)
-                lblstatus8.Text() = Status(8)
-                txtlog8.Text() = VoiceLog(8)
+            If Not cmdstart8.Enabled Then
+                lblmobile8.Text = MobNo(8)
+                lblaudiofile8.Text = AFile(8)
+                lblstatus8.Text = Status(8)
+                txtlog8.Text = VoiceLog(8)
                 If ObjPBSignal(8) <> "" Then
                     PBSignal8.Load(ObjPBSignal(8))
                 End If
@@ -156,11 +156,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart9.Enabled() Then
-                lblmobile9.Text() = MobNo(9)
-                lblaudiofile9.Text() = AFile(9)
-                lblstatus9.Text() = Status(9)
-                txtlog9.Text() = VoiceLog(9)
+            If Not cmdstart9.Enabled Then
+                lblmobile9.Text = MobNo(9)
+                lblaudiofile9.Text = AFile(9)
+                lblstatus9.Text = Status(9)
+                txtlog9.Text = VoiceLog(9)
                 If ObjPBSignal(9) <> "" Then
                     PBSignal9.Load(ObjPBSignal(9))
                 End If
@@ -171,11 +171,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart10.Enabled() Then
-                lblmobile10.Text() = MobNo(10)
-                lblaudiofile10.Text() = AFile(10)
-                lblstatus10.Text() = Status(10)
-                txtlog10.Text() = VoiceLog(10)
+            If Not cmdstart10.Enabled Then
+                lblmobile10.Text = MobNo(10)
+                lblaudiofile10.Text = AFile(10)
+                lblstatus10.Text = Status(10)
+                txtlog10.Text = VoiceLog(10)
                 If ObjPBSignal(10) <> "" Then
                     PBSignal10.Load(ObjPBSignal(10))
                 End If
@@ -186,11 +186,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart11.Enabled() Then
-                lblmobile11.Text() = MobNo(11)
-                lblaudiofile11.Text() = AFile(11)
-                lblstatus11.Text() = Status(11)
-                txtlog11.Text() = VoiceLog(11)
+            If Not cmdstart11.Enabled Then
+                lblmobile11.Text = MobNo(11)
+                lblaudiofile11.Text = AFile(11)
+                lblstatus11.Text = Status(11)
+                txtlog11.Text = VoiceLog(11)
                 If ObjPBSignal(11) <> "" Then
                     PBSignal11.Load(ObjPBSignal(11))
                 End If
@@ -201,11 +201,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart12.Enabled() Then
-                lblmobile12.Text() = MobNo(12)
-                lblaudiofile12.Text() = AFile(12)
-                lblstatus12.Text() = Status(12)
-                txtlog12.Text() = VoiceLog(12)
+            If Not cmdstart12.Enabled Then
+                lblmobile12.Text = MobNo(12)
+                lblaudiofile12.Text = AFile(12)
+                lblstatus12.Text = Status(12)
+                txtlog12.Text = VoiceLog(12)
                 If ObjPBSignal(12) <> "" Then
                     PBSignal12.Load(ObjPBSignal(12))
                 End If
@@ -216,11 +216,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart13.Enabled() Then
-                lblmobile13.Text() = MobNo(13)
-                lblaudiofile13.Text() = AFile(13)
-                lblstatus13.Text() = Status(13)
-                txtlog13.Text() = VoiceLog(13)
+            If Not cmdstart13.Enabled Then
+                lblmobile13.Text = MobNo(13)
+                lblaudiofile13.Text = AFile(13)
+                lblstatus13.Text = Status(13)
+                txtlog13.Text = VoiceLog(13)
                 If ObjPBSignal(13) <> "" Then
                     PBSignal13.Load(ObjPBSignal(13))
                 End If
@@ -231,11 +231,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart14.Enabled() Then
-                lblmobile14.Text() = MobNo(14)
-                lblaudiofile14.Text() = AFile(14)
-                lblstatus14.Text() = Status(14)
-                txtlog14.Text() = VoiceLog(14)
+            If Not cmdstart14.Enabled Then
+                lblmobile14.Text = MobNo(14)
+                lblaudiofile14.Text = AFile(14)
+                lblstatus14.Text = Status(14)
+                txtlog14.Text = VoiceLog(14)
                 If ObjPBSignal(14) <> "" Then
                     PBSignal14.Load(ObjPBSignal(14))
                 End If
@@ -246,11 +246,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart15.Enabled() Then
-                lblmobile15.Text() = MobNo(15)
-                lblaudiofile15.Text() = AFile(15)
-                lblstatus15.Text() = Status(15)
-                txtlog15.Text() = VoiceLog(15)
+            If Not cmdstart15.Enabled Then
+                lblmobile15.Text = MobNo(15)
+                lblaudiofile15.Text = AFile(15)
+                lblstatus15.Text = Status(15)
+                txtlog15.Text = VoiceLog(15)
                 If ObjPBSignal(15) <> "" Then
                     PBSignal15.Load(ObjPBSignal(15))
                 End If
@@ -262,11 +262,11 @@ Partial Public Class frmStartVoiceCallNew
             End If
 
 
-            If Not cmdstart16.Enabled() Then
-                lblmobile16.Text() = MobNo(16)
-                lblaudiofile16.Text() = AFile(16)
-                lblstatus16.Text() = Status(16)
-                txtlog16.Text() = VoiceLog(16)
+            If Not cmdstart16.Enabled Then
+                lblmobile16.Text = MobNo(16)
+                lblaudiofile16.Text = AFile(16)
+                lblstatus16.Text = Status(16)
+                txtlog16.Text = VoiceLog(16)
                 If ObjPBSignal(16) <> "" Then
                     PBSignal16.Load(ObjPBSignal(16))
                 End If
@@ -278,11 +278,11 @@ Partial Public Class frmStartVoiceCallNew
             End If
 
 
-            If Not cmdstart17.Enabled() Then
-                lblmobile17.Text() = MobNo(17)
-                lblaudiofile17.Text() = AFile(17)
-                lblstatus17.Text() = Status(17)
-                txtlog17.Text() = VoiceLog(17)
+            If Not cmdstart17.Enabled Then
+                lblmobile17.Text = MobNo(17)
+                lblaudiofile17.Text = AFile(17)
+                lblstatus17.Text = Status(17)
+                txtlog17.Text = VoiceLog(17)
                 If ObjPBSignal(17) <> "" Then
                     PBSignal17.Load(ObjPBSignal(17))
                 End If
@@ -294,11 +294,11 @@ Partial Public Class frmStartVoiceCallNew
             End If
 
 
-            If Not cmdstart18.Enabled() Then
-                lblmobile18.Text() = MobNo(18)
-                lblaudiofile18.Text() = AFile(18)
-                lblstatus18.Text() = Status(18)
-                txtlog18.Text() = VoiceLog(18)
+            If Not cmdstart18.Enabled Then
+                lblmobile18.Text = MobNo(18)
+                lblaudiofile18.Text = AFile(18)
+                lblstatus18.Text = Status(18)
+                txtlog18.Text = VoiceLog(18)
                 If ObjPBSignal(18) <> "" Then
                     PBSignal18.Load(ObjPBSignal(18))
                 End If
@@ -310,11 +310,11 @@ Partial Public Class frmStartVoiceCallNew
             End If
 
 
-            If Not cmdstart19.Enabled() Then
-                lblmobile19.Text() = MobNo(19)
-                lblaudiofile19.Text() = AFile(19)
-                lblstatus19.Text() = Status(19)
-                txtlog19.Text() = VoiceLog(19)
+            If Not cmdstart19.Enabled Then
+                lblmobile19.Text = MobNo(19)
+                lblaudiofile19.Text = AFile(19)
+                lblstatus19.Text = Status(19)
+                txtlog19.Text = VoiceLog(19)
                 If ObjPBSignal(19) <> "" Then
                     PBSignal19.Load(ObjPBSignal(19))
                 End If
@@ -326,11 +326,11 @@ Partial Public Class frmStartVoiceCallNew
             End If
 
 
-            If Not cmdstart20.Enabled() Then
-                lblmobile20.Text() = MobNo(20)
-                lblaudiofile20.Text() = AFile(20)
-                lblstatus20.Text() = Status(20)
-                txtlog20.Text() = VoiceLog(20)
+            If Not cmdstart20.Enabled Then
+                lblmobile20.Text = MobNo(20)
+                lblaudiofile20.Text = AFile(20)
+                lblstatus20.Text = Status(20)
+                txtlog20.Text = VoiceLog(20)
                 If ObjPBSignal(20) <> "" Then
                     PBSignal20.Load(ObjPBSignal(20))
                 End If
@@ -341,11 +341,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart21.Enabled() Then
-                lblmobile21.Text() = MobNo(21)
-                lblaudiofile21.Text() = AFile(21)
-                lblstatus21.Text() = Status(21)
-                txtlog21.Text() = VoiceLog(21)
+            If Not cmdstart21.Enabled Then
+                lblmobile21.Text = MobNo(21)
+                lblaudiofile21.Text = AFile(21)
+                lblstatus21.Text = Status(21)
+                txtlog21.Text = VoiceLog(21)
                 If ObjPBSignal(21) <> "" Then
                     PBSignal21.Load(ObjPBSignal(21))
                 End If
@@ -356,11 +356,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart22.Enabled() Then
-                lblmobile22.Text() = MobNo(22)
-                lblaudiofile22.Text() = AFile(22)
-                lblstatus22.Text() = Status(22)
-                txtlog22.Text() = VoiceLog(22)
+            If Not cmdstart22.Enabled Then
+                lblmobile22.Text = MobNo(22)
+                lblaudiofile22.Text = AFile(22)
+                lblstatus22.Text = Status(22)
+                txtlog22.Text = VoiceLog(22)
                 If ObjPBSignal(22) <> "" Then
                     PBSignal22.Load(ObjPBSignal(22))
                 End If
@@ -371,11 +371,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart23.Enabled() Then
-                lblmobile23.Text() = MobNo(23)
-                lblaudiofile23.Text() = AFile(23)
-                lblstatus23.Text() = Status(23)
-                txtlog23.Text() = VoiceLog(23)
+            If Not cmdstart23.Enabled Then
+                lblmobile23.Text = MobNo(23)
+                lblaudiofile23.Text = AFile(23)
+                lblstatus23.Text = Status(23)
+                txtlog23.Text = VoiceLog(23)
                 If ObjPBSignal(23) <> "" Then
                     PBSignal23.Load(ObjPBSignal(23))
                 End If
@@ -386,11 +386,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart24.Enabled() Then
-                lblmobile24.Text() = MobNo(24)
-                lblaudiofile24.Text() = AFile(24)
-                lblstatus24.Text() = Status(24)
-                txtlog24.Text() = VoiceLog(24)
+            If Not cmdstart24.Enabled Then
+                lblmobile24.Text = MobNo(24)
+                lblaudiofile24.Text = AFile(24)
+                lblstatus24.Text = Status(24)
+                txtlog24.Text = VoiceLog(24)
                 If ObjPBSignal(24) <> "" Then
                     PBSignal24.Load(ObjPBSignal(24))
                 End If
@@ -401,11 +401,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart25.Enabled() Then
-                lblmobile25.Text() = MobNo(25)
-                lblaudiofile25.Text() = AFile(25)
-                lblstatus25.Text() = Status(25)
-                txtlog25.Text() = VoiceLog(25)
+            If Not cmdstart25.Enabled Then
+                lblmobile25.Text = MobNo(25)
+                lblaudiofile25.Text = AFile(25)
+                lblstatus25.Text = Status(25)
+                txtlog25.Text = VoiceLog(25)
                 If ObjPBSignal(25) <> "" Then
                     PBSignal25.Load(ObjPBSignal(25))
                 End If
@@ -416,11 +416,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart26.Enabled() Then
-                lblmobile26.Text() = MobNo(26)
-                lblaudiofile26.Text() = AFile(26)
-                lblstatus26.Text() = Status(26)
-                txtlog26.Text() = VoiceLog(26)
+            If Not cmdstart26.Enabled Then
+                lblmobile26.Text = MobNo(26)
+                lblaudiofile26.Text = AFile(26)
+                lblstatus26.Text = Status(26)
+                txtlog26.Text = VoiceLog(26)
                 If ObjPBSignal(26) <> "" Then
                     PBSignal26.Load(ObjPBSignal(26))
                 End If
@@ -431,11 +431,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart27.Enabled() Then
-                lblmobile27.Text() = MobNo(27)
-                lblaudiofile27.Text() = AFile(27)
-                lblstatus27.Text() = Status(27)
-                txtlog27.Text() = VoiceLog(27)
+            If Not cmdstart27.Enabled Then
+                lblmobile27.Text = MobNo(27)
+                lblaudiofile27.Text = AFile(27)
+                lblstatus27.Text = Status(27)
+                txtlog27.Text = VoiceLog(27)
                 If ObjPBSignal(27) <> "" Then
                     PBSignal27.Load(ObjPBSignal(27))
                 End If
@@ -446,11 +446,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart28.Enabled() Then
-                lblmobile28.Text() = MobNo(28)
-                lblaudiofile28.Text() = AFile(28)
-                lblstatus28.Text() = Status(28)
-                txtlog28.Text() = VoiceLog(28)
+            If Not cmdstart28.Enabled Then
+                lblmobile28.Text = MobNo(28)
+                lblaudiofile28.Text = AFile(28)
+                lblstatus28.Text = Status(28)
+                txtlog28.Text = VoiceLog(28)
                 If ObjPBSignal(28) <> "" Then
                     PBSignal28.Load(ObjPBSignal(28))
                 End If
@@ -461,11 +461,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart29.Enabled() Then
-                lblmobile29.Text() = MobNo(29)
-                lblaudiofile29.Text() = AFile(29)
-                lblstatus29.Text() = Status(29)
-                txtlog29.Text() = VoiceLog(29)
+            If Not cmdstart29.Enabled Then
+                lblmobile29.Text = MobNo(29)
+                lblaudiofile29.Text = AFile(29)
+                lblstatus29.Text = Status(29)
+                txtlog29.Text = VoiceLog(29)
                 If ObjPBSignal(29) <> "" Then
                     PBSignal29.Load(ObjPBSignal(29))
                 End If
@@ -476,11 +476,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart30.Enabled() Then
-                lblmobile30.Text() = MobNo(30)
-                lblaudiofile30.Text() = AFile(30)
-                lblstatus30.Text() = Status(30)
-                txtlog30.Text() = VoiceLog(30)
+            If Not cmdstart30.Enabled Then
+                lblmobile30.Text = MobNo(30)
+                lblaudiofile30.Text = AFile(30)
+                lblstatus30.Text = Status(30)
+                txtlog30.Text = VoiceLog(30)
                 If ObjPBSignal(30) <> "" Then
                     PBSignal30.Load(ObjPBSignal(30))
                 End If
@@ -491,11 +491,11 @@ Partial Public Class frmStartVoiceCallNew
                 End If
             End If
 
-            If Not cmdstart31.Enabled() Then
-                lblmobile31.Text() = MobNo(31)
-                lblaudiofile31.Text() = AFile(31)
-                lblstatus31.Text() = Status(31)
-                txtlog31.Text() = VoiceLog(31)
+            If Not cmdstart31.Enabled Then
+                lblmobile31.Text = MobNo(31)
+                lblaudiofile31.Text = AFile(31)
+                lblstatus31.Text = Status(31)
+                txtlog31.Text = VoiceLog(31)
                 If ObjPBSignal(31) <> "" Then
                     PBSignal31.Load(ObjPBSignal(31))
                 End If
@@ -508,11 +508,11 @@ Partial Public Class frmStartVoiceCallNew
 
             ' 32 is the highest index read. Adding a line means new controls plus arrays sized
             ' past 32, and a new block both here and in the Voiceflag section.
-            If Not cmdstart32.Enabled() Then
-                lblmobile32.Text() = MobNo(32)
-                lblaudiofile32.Text() = AFile(32)
-                lblstatus32.Text() = Status(32)
-                txtlog32.Text() = VoiceLog(32)
+            If Not cmdstart32.Enabled Then
+                lblmobile32.Text = MobNo(32)
+                lblaudiofile32.Text = AFile(32)
+                lblstatus32.Text = Status(32)
+                txtlog32.Text = VoiceLog(32)
                 If ObjPBSignal(32) <> "" Then
                     PBSignal32.Load(ObjPBSignal(32))
                 End If
