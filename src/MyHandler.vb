@@ -12,7 +12,6 @@ Public Class MyHandler
     Dim spfstream As SpFileStream
     Dim i As Integer
     Dim voiceperson(10) As String
-    Dim strvoice As String
     Dim Svoice As SpVoice
     Dim Token As ISpeechObjectToken
     Dim svsf As SpeechVoiceSpeakFlags
@@ -37,8 +36,7 @@ Public Class MyHandler
         i = 0
         Svoice = New SpVoice
         For Each Token In Svoice.GetVoices
-            strvoice = Token.GetDescription
-            voiceperson(i) = strvoice
+            voiceperson(i) = Token.GetDescription
             i = i + 1
         Next
     End Sub
@@ -74,13 +72,13 @@ Public Class MyHandler
                 If oResponse IsNot Nothing Then
                     oResponseStream = oResponse.GetResponseStream
                     oFileStream = File.Create(localFilename)
-                    Dim iBytesRead = New Byte(4096) {}
-                    Dim iBytesSize As Integer
+                    Dim buffer = New Byte(4096) {}
+                    Dim bytesRead As Integer
                     Do
-                        iBytesSize = oResponseStream.Read(iBytesRead, 0, iBytesRead.Length)
-                        oFileStream.Write(iBytesRead, 0, iBytesSize)
-                        iBytesProcessed += iBytesSize
-                    Loop While iBytesSize > 0
+                        bytesRead = oResponseStream.Read(buffer, 0, buffer.Length)
+                        oFileStream.Write(buffer, 0, bytesRead)
+                        iBytesProcessed += bytesRead
+                    Loop While bytesRead > 0
                 End If
             End If
             oFileStream.Position = 0
@@ -101,35 +99,29 @@ Public Class MyHandler
         Dim tran As OleDbTransaction
         SyncLock HSNo
             Try
-                Dim UserName, Password, MobileNo, TypeofCall, DPPath, pfname As String
-                Dim voice, sp, AppPath As String
+                Dim UserName, Password, MobileNo, TypeofCall, channel, pfname As String
+                Dim voice, answer, webfolder As String
                 Dim priority As String
 
                 Dim tcon As OleDbConnection = New OleDbConnection
                 Dim dr As OleDbDataReader
-                Dim ur As String
-                Dim ur1 As String
-                Dim tmp As String
-                Dim mulmob, smsno As Integer
+                Dim credit, callcount As Integer
                 Dim com, com2 As OleDbCommand
                 Dim msgid As Integer
                 Dim filesizedownload As Long
                 Dim tot As Integer
-                Dim dtdate, dttime As String
-                Dim msn() As String
-                ur = request.Url
-                tmp = ur.Replace("?", "=")
-                ur1 = tmp.Replace("&", "=")
-                msn = ur1.Split("=")
-                sp = ""
-                Dim sws As Integer = -1
-                Dim swsch As Integer = -1
+                Dim dtdate, dttime, webfile As String
+                Dim urlparts() As String
+                urlparts = request.Url.Replace("?", "=").Replace("&", "=").Split("=")
+                answer = ""
+                Dim outboxno As Integer = -1
+                Dim scheduleno As Integer = -1
                 Dim dno As Integer = 0
-                AppPath = MainModule.AppPath & "\WebFiles\"
-                If msn(0) = "" Then
+                webfolder = MainModule.AppPath & "\WebFiles\"
+                If urlparts(0) = "" Then
                     Exit Function
                 End If
-                If msn(0) = "/favicon.ico" Then
+                If urlparts(0) = "/favicon.ico" Then
                     Exit Function
                 End If
                 UserName = request.Query("username")
@@ -139,7 +131,7 @@ Public Class MyHandler
                 voice = request.Query("voice")
                 voice = System.Web.HttpUtility.UrlDecode(voice)
                 voice = System.Web.HttpUtility.HtmlDecode(voice)
-                If msn(0) = "/updatevoicestatus" Then
+                If urlparts(0) = "/updatevoicestatus" Then
                     Dim msgid1 As String = request.Query("uid").ToString()
                     Dim callondate As String = request.Query("calledon").ToString()
                     Dim calltime As String = request.Query("calltime").ToString()
@@ -261,7 +253,6 @@ Public Class MyHandler
                         End If
 
                     Catch ex1 As Exception
-                        Dim error_in_uid_not_exist2 As String = ex1.Message + ex1.StackTrace
                         response.Content = ex1.Message
                         Return True
                     Finally
@@ -294,14 +285,14 @@ Public Class MyHandler
                         End Try
                         Try
                             If request.Query("mobiledeviceid") = "" Then
-                                DPPath = dr.GetValue(6)
+                                channel = dr.GetValue(6)
                             Else
-                                DPPath = request.Query("mobiledeviceid")
+                                channel = request.Query("mobiledeviceid")
                             End If
                         Catch ex As Exception
-                            DPPath = "Any"
+                            channel = "Any"
                         End Try
-                        DPPath = StrConv(DPPath, VbStrConv.ProperCase)
+                        channel = StrConv(channel, VbStrConv.ProperCase)
                         Try
                             If request.Query("profile") = "" Then
                                 pfname = dr.GetValue(7)
@@ -325,25 +316,24 @@ Public Class MyHandler
 
                         If TypeofCall.ToLower = "text" Then
                             FindPersonIndex(pfname)
-                            dtdate = voice.Substring(voice.Replace("\", "/").LastIndexOf("/") + 1)
-                            dtdate = dtdate.Insert(0, AppPath)
-                            If (File.Exists(dtdate) = False) Then
-                                ur1 = voice + " " + dtdate
-                                filesizedownload = DownloadFile(voice, dtdate)
+                            webfile = voice.Substring(voice.Replace("\", "/").LastIndexOf("/") + 1)
+                            webfile = webfile.Insert(0, webfolder)
+                            If (File.Exists(webfile) = False) Then
+                                filesizedownload = DownloadFile(voice, webfile)
                                 If filesizedownload > 0 Then
-                                    voice = dtdate
+                                    voice = webfile
                                 Else
                                     dr.Close()
                                     response.Content = "Invalid File."
                                     Return True
                                 End If
                             Else
-                                voice = dtdate
+                                voice = webfile
                             End If
                             Dim sr As New StreamReader(voice)
                             speechtext = sr.ReadToEnd()
                             sr.Close()
-                            voice = AppPath & Left(MobileNo, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                            voice = webfolder & Left(MobileNo, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
 
                             Svoice = New SpVoice
                             spfstream = New SpFileStream
@@ -357,20 +347,19 @@ Public Class MyHandler
                             Svoice.Speak(speechtext, svsf)
                             spfstream.Close()
                         Else
-                            dtdate = voice.Substring(voice.Replace("\", "/").LastIndexOf("/") + 1)
-                            dtdate = dtdate.Insert(0, AppPath)
-                            If (File.Exists(dtdate) = False) Then
-                                ur1 = voice + " " + dtdate
-                                filesizedownload = DownloadFile(voice, dtdate)
+                            webfile = voice.Substring(voice.Replace("\", "/").LastIndexOf("/") + 1)
+                            webfile = webfile.Insert(0, webfolder)
+                            If (File.Exists(webfile) = False) Then
+                                filesizedownload = DownloadFile(voice, webfile)
                                 If filesizedownload > 0 Then
-                                    voice = Application.StartupPath & "\Webfiles\" & (New System.IO.FileInfo(dtdate)).Name & ".wav"
+                                    voice = Application.StartupPath & "\Webfiles\" & (New System.IO.FileInfo(webfile)).Name & ".wav"
                                 Else
                                     dr.Close()
                                     response.Content = "Invalid File."
                                     Return True
                                 End If
                             Else
-                                voice = Application.StartupPath & "\Webfiles\" & (New System.IO.FileInfo(dtdate)).Name & ".wav"
+                                voice = Application.StartupPath & "\Webfiles\" & (New System.IO.FileInfo(webfile)).Name & ".wav"
                             End If
                             If File.Exists(voice) = False Then
                                 dr.Close()
@@ -378,32 +367,32 @@ Public Class MyHandler
                                 Return True
                             End If
                         End If
-                        If msn(0) = "/SendVoiceCall" Then
+                        If urlparts(0) = "/SendVoiceCall" Then
                             If System.Web.HttpUtility.UrlDecode(request.Query("mobileno")).Contains(",") Then
                                 Dim mobileArr() As String = System.Web.HttpUtility.UrlDecode(request.Query("mobileno")).Split(",")
                                 tot = mobileArr.Length
-                                mulmob = dr.GetValue(3)
-                                If (mulmob < tot) Then
-                                    smsno = dr.GetValue(3)
+                                credit = dr.GetValue(3)
+                                If (credit < tot) Then
+                                    callcount = dr.GetValue(3)
                                 Else
-                                    smsno = mobileArr.Length
+                                    callcount = mobileArr.Length
                                 End If
-                                For i = 0 To smsno - 1
+                                For i = 0 To callcount - 1
                                     MobileNo = mobileArr(i)
 
-                                    If (sws = -1) Then
-                                        sws = FindNextNo("outbox")
+                                    If (outboxno = -1) Then
+                                        outboxno = FindNextNo("outbox")
                                     Else
-                                        sws = sws + 1
+                                        outboxno = outboxno + 1
                                     End If
-                                    Dim sms As Boolean = False
-                                    While (sms = False)
+                                    Dim inserted As Boolean = False
+                                    While (inserted = False)
                                         Try
-                                            com = New OleDbCommand("insert into outbox values(" & sws & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,'" & Now & "',?,'Pending'," & msgid & ",1) ", con)
-                                            com.Parameters.AddWithValue("?", DPPath)
+                                            com = New OleDbCommand("insert into outbox values(" & outboxno & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,'" & Now & "',?,'Pending'," & msgid & ",1) ", con)
+                                            com.Parameters.AddWithValue("?", channel)
                                             com.Parameters.AddWithValue("?", priority)
                                             com.ExecuteNonQuery()
-                                            sms = True
+                                            inserted = True
                                         Catch eri As Exception
                                             If eri.Message.Contains("locked") = True Then
                                                 Thread.Sleep(20)
@@ -418,19 +407,19 @@ Public Class MyHandler
                                 Next
                             Else
                                 tot = 1
-                                If (sws = -1) Then
-                                    sws = FindNextNo("outbox")
+                                If (outboxno = -1) Then
+                                    outboxno = FindNextNo("outbox")
                                 Else
-                                    sws = sws + 1
+                                    outboxno = outboxno + 1
                                 End If
-                                Dim sms As Boolean = False
-                                While (sms = False)
+                                Dim inserted As Boolean = False
+                                While (inserted = False)
                                     Try
-                                        com = New OleDbCommand("insert into outbox values(" & sws & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,'" & Now & "',?,'Pending'," & msgid & ",1) ", con)
-                                        com.Parameters.AddWithValue("?", DPPath)
+                                        com = New OleDbCommand("insert into outbox values(" & outboxno & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,'" & Now & "',?,'Pending'," & msgid & ",1) ", con)
+                                        com.Parameters.AddWithValue("?", channel)
                                         com.Parameters.AddWithValue("?", priority)
                                         com.ExecuteNonQuery()
-                                        sms = True
+                                        inserted = True
                                     Catch eri As Exception
                                         If eri.Message.Contains("locked") = True Then
                                             Thread.Sleep(20)
@@ -442,12 +431,12 @@ Public Class MyHandler
 
                                 dno += 1
                             End If
-                            mulmob = dr.GetValue(3)
-                            com2 = New OleDbCommand("UPDATE UserManagement SET Credit='" & Val(mulmob - dno) & "' WHERE UserName=?", con)
+                            credit = dr.GetValue(3)
+                            com2 = New OleDbCommand("UPDATE UserManagement SET Credit='" & Val(credit - dno) & "' WHERE UserName=?", con)
                             com2.Parameters.AddWithValue("?", UserName)
                             com2.ExecuteNonQuery()
                             response.Content = "Submitted Successfully..."
-                        ElseIf msn(0) = "/ScheduleVoiceCall" Then
+                        ElseIf urlparts(0) = "/ScheduleVoiceCall" Then
                             dtdate = request.Query("date")
                             dtdate = System.Web.HttpUtility.UrlDecode(dtdate)
                             dttime = request.Query("time")
@@ -455,23 +444,23 @@ Public Class MyHandler
                             If System.Web.HttpUtility.UrlDecode(request.Query("mobileno")).Contains(",") Then
                                 Dim mobileArr() As String = System.Web.HttpUtility.UrlDecode(request.Query("mobileno")).Split(",")
                                 tot = mobileArr.Length
-                                mulmob = dr.GetValue(3)
-                                If (mulmob < tot) Then
-                                    smsno = dr.GetValue(3)
+                                credit = dr.GetValue(3)
+                                If (credit < tot) Then
+                                    callcount = dr.GetValue(3)
                                 Else
-                                    smsno = mobileArr.Length
+                                    callcount = mobileArr.Length
                                 End If
-                                For i = 0 To smsno - 1
+                                For i = 0 To callcount - 1
                                     MobileNo = mobileArr(i)
 
-                                    If (swsch = -1) Then
-                                        swsch = FindNextNo("schedule")
+                                    If (scheduleno = -1) Then
+                                        scheduleno = FindNextNo("schedule")
                                     Else
-                                        swsch = swsch + 1
+                                        scheduleno = scheduleno + 1
                                     End If
 
-                                    com2 = New OleDbCommand("insert into schedule values(" & swsch & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,?,?,?,'UnProcessed') ", con)
-                                    com2.Parameters.AddWithValue("?", DPPath)
+                                    com2 = New OleDbCommand("insert into schedule values(" & scheduleno & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,?,?,?,'UnProcessed') ", con)
+                                    com2.Parameters.AddWithValue("?", channel)
                                     com2.Parameters.AddWithValue("?", priority)
                                     com2.Parameters.AddWithValue("?", If(dtdate, ""))
                                     com2.Parameters.AddWithValue("?", If(dttime, ""))
@@ -483,14 +472,14 @@ Public Class MyHandler
                             Else
                                 tot = 1
 
-                                If (swsch = -1) Then
-                                    swsch = FindNextNo("schedule")
+                                If (scheduleno = -1) Then
+                                    scheduleno = FindNextNo("schedule")
                                 Else
-                                    swsch = swsch + 1
+                                    scheduleno = scheduleno + 1
                                 End If
 
-                                com2 = New OleDbCommand("insert into schedule values(" & swsch & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,?,?,?,'UnProcessed') ", con)
-                                com2.Parameters.AddWithValue("?", DPPath)
+                                com2 = New OleDbCommand("insert into schedule values(" & scheduleno & ",'" & Rep(MobileNo) & "','" & Rep(voice) & "',?,?,?,?,'UnProcessed') ", con)
+                                com2.Parameters.AddWithValue("?", channel)
                                 com2.Parameters.AddWithValue("?", priority)
                                 com2.Parameters.AddWithValue("?", If(dtdate, ""))
                                 com2.Parameters.AddWithValue("?", If(dttime, ""))
@@ -498,8 +487,8 @@ Public Class MyHandler
 
                                 dno += 1
                             End If
-                            mulmob = dr.GetValue(3)
-                            com2 = New OleDbCommand("UPDATE UserManagement SET Credit='" & Val(mulmob - dno) & "' WHERE UserName=?", con)
+                            credit = dr.GetValue(3)
+                            com2 = New OleDbCommand("UPDATE UserManagement SET Credit='" & Val(credit - dno) & "' WHERE UserName=?", con)
                             com2.Parameters.AddWithValue("?", UserName)
                             com2.ExecuteNonQuery()
                             response.Content = "Submitted Successfully..."
@@ -519,20 +508,20 @@ Public Class MyHandler
                     If dr.Read = True Then
                         If (dr.GetValue(0) = UserName And dr.GetValue(1) = Password) Then
                             If Not dr.GetValue(2) > Now Then
-                                sp = "Your Validity is Expired"
+                                answer = "Your Validity is Expired"
                                 com2 = New OleDbCommand("Update UserManagement SET CheckActive=False WHERE UserName=?", con)
                                 com2.Parameters.AddWithValue("?", UserName)
                                 com2.ExecuteNonQuery()
                                 com2.Dispose()
                             End If
                             If Not dr.GetValue(3) > 0 Then
-                                sp = "Your Credit Is 0"
+                                answer = "Your Credit Is 0"
                                 com2 = New OleDbCommand("Update UserManagement SET CheckActive=False WHERE UserName=?", con)
                                 com2.Parameters.AddWithValue("?", UserName)
                                 com2.ExecuteNonQuery()
                                 com2.Dispose()
                             End If
-                            response.Content = sp
+                            response.Content = answer
                         End If
                         dr.Close()
                         Return True
@@ -550,12 +539,9 @@ Public Class MyHandler
         End SyncLock
     End Function
     Private Sub SendReply(ByVal msgid As Integer, ByVal callstatus As String, ByVal duration As Integer, ByVal callcom As Boolean, ByVal reason As String, ByVal detail As String, ByVal chnl As String, ByVal ftext As String)
-        Dim responseString As String
-        Dim dtdatetime As Date
-        dtdatetime = Now()
         Try
 
-            Dim newdate = dtdatetime.ToString("dd/MM/yyyy HH:mm")
+            Dim newdate = Now.ToString("dd/MM/yyyy HH:mm")
             Dim callisue As String
             If callcom = True Then
                 callisue = "YES"
@@ -590,7 +576,7 @@ Public Class MyHandler
                 Dim resp As System.Net.HttpWebResponse = webrequest.GetResponse()
                 Dim content = resp.GetResponseStream()
                 Dim reader As New StreamReader(content)
-                responseString = reader.ReadToEnd()
+                reader.ReadToEnd()
                 reader.Close()
             End If
 
@@ -613,7 +599,6 @@ Public Class MyHandler
         HTTPLog = HTTPLog.Insert(0, "URL = " & url & vbCrLf)
 
         Dim obres = Newtonsoft.Json.JsonConvert.DeserializeObject(jsonres)
-        jsonres = jsonres.Replace(Chr(34), "")
         dtmfstr = obres("Filter").ToString().Replace(Chr(34), "")
         dtmfstr = dtmfstr.Replace("[", "")
         dtmfstr = dtmfstr.Replace("]", "")
