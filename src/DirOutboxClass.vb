@@ -4,24 +4,23 @@ Imports SpeechLib
 
 Public Class DirOutboxClass
     Dim tcon1 As New OleDbConnection(ConStr)
-    Dim tcom1, tcom2, tcom3 As OleDbCommand
-    Dim tdr1, tdr2, tdr3 As OleDbDataReader
+    Dim tcom1 As OleDbCommand
+    Dim tdr1 As OleDbDataReader
     Dim d As DirectoryInfo
     Dim f As FileInfo
     Dim sr As StreamReader
-    Dim flag As Boolean
+    Dim invalidMobile As Boolean
     Dim afile, fullname, filename, filename1, mobile, c As String
     Dim ono As Integer
     Dim myFolder, myChannel, myProfile, myAudioPath As String
     Dim myPrior As Integer
-    Dim l, l1, i As Int32
+    Dim l, i As Int32
     Dim voiceperson(10) As String
-    Dim strvoice As String
     Dim Svoice As SpVoice
     Dim Token As ISpeechObjectToken
     Dim svsf As SpeechVoiceSpeakFlags
     Dim sw As StreamReader
-    Dim person, speechtext, dummy As String
+    Dim person, speechtext As String
     Dim vol, rat, vformat As Integer
     Dim perindex As Integer
     Dim spfstream As SpFileStream
@@ -31,8 +30,7 @@ Public Class DirOutboxClass
         Svoice = New SpeechLib.SpVoice
 
         For Each Token In Svoice.GetVoices
-            strvoice = Token.GetDescription(0)
-            voiceperson(i) = strvoice
+            voiceperson(i) = Token.GetDescription(0)
             i = i + 1
         Next
     End Sub
@@ -81,7 +79,7 @@ Public Class DirOutboxClass
                             filename = filename.Replace("+91", "")
                             filename = filename.Trim
                             Call CheckMobile()
-                            If flag = True Then
+                            If invalidMobile = True Then
                                 f.Delete()
                             Else
                                 mobile = filename1
@@ -97,8 +95,7 @@ Public Class DirOutboxClass
                                         sw = New StreamReader(afile)
                                         speechtext = sw.ReadToEnd
                                         sw.Close()
-                                        dummy = afile.Substring(0, afile.LastIndexOf("\")) & "\" & mobile & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
-                                        afile = dummy
+                                        afile = afile.Substring(0, afile.LastIndexOf("\")) & "\" & mobile & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
 
                                         Svoice = New SpVoice
                                         spfstream = New SpFileStream
@@ -118,8 +115,7 @@ Public Class DirOutboxClass
 
                                 ElseIf LCase(afile).Contains(".txt") = False And LCase(afile).Contains(".wav") = False Then
                                     speechtext = afile
-                                    dummy = AppPath & "/RecordedFiles/" & mobile & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
-                                    afile = dummy
+                                    afile = AppPath & "/RecordedFiles/" & mobile & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
 
                                     Svoice = New SpVoice
                                     spfstream = New SpFileStream
@@ -155,22 +151,22 @@ Public Class DirOutboxClass
         filename1 = Trim(Mid(filename, 1, InStr(1, filename, ".") - 1))
         l = Len(filename1)
         If l < 10 Then
-            flag = True
+            invalidMobile = True
             Exit Sub
         Else
             If l > 10 And InStr(1, filename1, "_") > 0 Then
                 filename1 = Trim(Mid(filename1, 1, InStr(1, filename1, "_") - 1))
                 l = Len(filename1)
             Else
-                filename1 = filename : filename1 = Trim(Mid(filename, 1, InStr(1, filename, ".") - 1))
+                filename1 = Trim(Mid(filename, 1, InStr(1, filename, ".") - 1))
                 l = Len(filename1)
             End If
 
-            flag = False
+            invalidMobile = False
             For i = 1 To l
                 c = Mid(filename1, i, 1)
                 If Asc(c) < 48 Or Asc(c) > 57 Then
-                    flag = True
+                    invalidMobile = True
                 End If
             Next
         End If
