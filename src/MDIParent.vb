@@ -61,7 +61,7 @@ Public Class MDIParent
     End Sub
 
     Private Sub mnuforward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuforward.Click
-        ShowChild(ObjForwordDirectory)
+        ShowChild(ObjForwardDirectory)
     End Sub
 
     Private Sub mnuhttp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuhttp.Click

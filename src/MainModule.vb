@@ -56,7 +56,7 @@ Module MainModule
     Public ObjGroupAudio2 As frmGroupToAudiomain
     Public ObjForwardGroup As ForwardGroup
     Public ObjGroupAudioDtmf As frmGroupToAudio1
-    Public ObjForwordDirectory As frmForwardFromDir
+    Public ObjForwardDirectory As frmForwardFromDir
     Public ObjAboutUs As frmAboutUs1
     Public ObjMDI As MDIParent
     Public ObjDirOutbox As frmOutboxDirectory
